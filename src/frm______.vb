@@ -1,0 +1,50 @@
+Imports ADODB
+
+Public Class frmИмпорт
+    Private Sub frmИмпорт_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Only files ending in lowercase ".mdb" are listed, and the load fails here if the
+        ' Загрузка folder is missing.
+        Dim variable_ = System.IO.Directory.EnumerateFiles(Application.StartupPath + "\Загрузка").Select(Function(file) file).Where(Function(file) file.ToString.EndsWith(".mdb")).ToList()
+
+        txtbox_NamePath.Text = "\Загрузка"
+
+        For Each file As String In variable_
+            lstbox_Files.Items.Add(" " + IO.Path.GetFileName(file))
+        Next
+    End Sub
+    Private Sub btn_Импорт_Click(sender As Object, e As EventArgs) Handles btn_Импорт.Click
+        Dim сondition As Boolean
+        сondition = chbox_Cond.Checked
+
+        Me.Cursor = Cursors.WaitCursor ' Стрелка показывает прогресс
+
+        '1) Перебираем каждый файл, сравниваем 
+        U_Импорт.Импорт(Me, Параметры.codeSub, Параметры.codeLes, сondition, UpdateExistingRadio.Checked)
+
+        'Удаление пустых строк по Номер-Лесхоз, Номер_участковоелесничество, Номер_лесного_квартала, Номер_выдела
+        m_Control.m_УдаляемПустыеНулевые()
+        ' Runs after empty rows are removed, so the refresh shows the cleaned data.
+        m_Control.m_ЧистимИнформациюИОбноSqlAll()
+
+        Me.Cursor = Cursors.Default 'Стрелка обычная
+
+        Me.Close()
+    End Sub
+    Private Sub btn_Выход_Click(sender As Object, e As EventArgs) Handles btn_Выход.Click
+        Me.Close()
+    End Sub
+
+    Private Sub lstbox_Files_DrawItem(sender As Object, e As DrawItemEventArgs) Handles lstbox_Files.DrawItem
+
+    End Sub
+
+    Private Sub frmИмпорт_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+
+    End Sub
+
+    Private Sub chbox_Cond_CheckedChanged(sender As Object, e As EventArgs) Handles chbox_Cond.CheckedChanged
+        ' The add-only and update-only choices apply only when existing records are kept, so they
+        ' are hidden while this box is checked.
+        gr_box_Cond.Visible = Not chbox_Cond.Checked
+    End Sub
+End Class
