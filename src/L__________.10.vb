@@ -253,7 +253,7 @@ Partial Module L_Аналитика
                 ' If no contracts match, no workbook is created and Excel is never started.
                 If sPhoto <> 0 Then
 
-                    cN = Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                    cN = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                     ' Heading data for the report. The query has no WHERE clause. If с_Вход has
                     ' several rows, the loop keeps the last one read. If it has none, cPer and cSx
@@ -282,7 +282,7 @@ Partial Module L_Аналитика
                         ' the working directory, with month and day not zero-padded. The final
                         ' message builds the same path separately, so the two must be changed
                         ' together.
-                        cN = sCurPath & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                        cN = sCurPath & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
                         ' "1" gives the аренда prefix, "2" gives ПБП, and anything else gives БП.
                         ' With the current template the file becomes, for example,
                         ' 6-ОИП_аренда_3_Заготовка древесины.xlsx.
@@ -401,7 +401,7 @@ Partial Module L_Аналитика
                     L_Выполнение_ПБ.Close()
                     ' The message shows the folder relative to the working directory, not the full
                     ' path.
-                    MsgBox("Файлы сохранены в папку " & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now) & "\")
+                    MsgBox("Файлы сохранены в папку " & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) & "\")
 
                 Else
                     ' Reached when the distinct query found no contract of the chosen type.

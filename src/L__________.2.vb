@@ -24,7 +24,7 @@ Partial Module L_Аналитика
                 Dim headerD As String = ""
                 ' The folder name uses unpadded parts, so a one-digit month or day appears as a
                 ' single digit.
-                Dim pathResult As String = path & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                Dim pathResult As String = path & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
                 Dim file As String = path & "\Шаблоны\Сведения о договорах_субъект.xlsx"
                 ' The template is checked before any folder is created or Excel is started, so a
                 ' missing template leaves nothing behind.
@@ -146,7 +146,7 @@ Partial Module L_Аналитика
                 If cntDatas <> 0 Then
 
                     'открываем файл книги Excel
-                    Dim ObjDir As String = (Year(Now) & "_" & Month(Now) & "_" & Day(Now))
+                    Dim ObjDir As String = (Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now))
                     excel_current = CreateObject("Excel.Application")
                     For i = 0 To fileTemplates.Count - 1
                         file = path & "\Шаблоны\" & fileTemplates(i) & ".xlsx"

@@ -88,12 +88,12 @@ Partial Module L_Аналитика
                     MsgBox("Нет данных!!!")
 
                 Else
-                    Dim strF As String = Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                    Dim strF As String = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
 
 
                     ' The output folder is named year_month_day without zero padding.
-                    strIz = strIz & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                    strIz = strIz & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
 
                     sql = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование " & _
@@ -233,7 +233,7 @@ Partial Module L_Аналитика
 
                     L_Выполнение_ПБ.Close()
 
-                    MsgBox("Файлы сохранены в папку " & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now) & "\")
+                    MsgBox("Файлы сохранены в папку " & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) & "\")
 
                 End If
             Catch ex As Exception

@@ -139,7 +139,7 @@ Partial Module L_Аналитика
                 ' With no contracts at all, no workbook is opened and only the message is shown.
                 If iCountForest <> 0 Then
                     Dim dir_name As String
-                    dir_name = "" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                    dir_name = "" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
                     ' If с_Вход holds several rows, the header takes the last one read. If it is
                     ' empty, both header cells stay empty.
                     sSQL = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование  " &
@@ -161,7 +161,7 @@ Partial Module L_Аналитика
                         strFileIn = mydir & "\Шаблоны\" & listNameTemplate(x) & ".xlsx"
                         ' Month and day are not zero-padded. The same expression is repeated in
                         ' the final message, so the two must stay in step.
-                        strFileOut = mydir & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                        strFileOut = mydir & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
                         ' With the current template name (31 characters), Left keeps 14
                         ' characters, giving "6-ОИП_Договоры_6_Объемы работ.xlsx".
                         strFileOut = strFileOut & "\6-ОИП_Договоры_" & Microsoft.VisualBasic.Left(listNameTemplate(x), Len(listNameTemplate(x)) - 17) & ".xlsx"
@@ -267,7 +267,7 @@ Partial Module L_Аналитика
                     appEXL = Nothing
                     ACNTDB.Close()
                     L_Выполнение_ПБ.Close()
-                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now) & "\")
+                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) & "\")
                 Else
                     MsgBox("Нет данных!!!")
                 End If

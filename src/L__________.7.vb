@@ -51,7 +51,7 @@ Partial Module L_Аналитика
 
                 If iStr <> 0 Then
                     Dim DateNow As String
-                    DateNow = Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                    DateNow = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                     selectString = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование " &
                         " FROM (с_Вход INNER JOIN Словарь_СубъектовРФ ON с_Вход.КодСубъектаРФ = Словарь_СубъектовРФ.КодСубъектаРФ) INNER JOIN Сп_ПериодОтчёта ON с_Вход.Период = Сп_ПериодОтчёта.КодПериодаОтчёта;"
@@ -74,7 +74,7 @@ Partial Module L_Аналитика
                         fileExcel1 = expfile & "\Шаблоны\" & lstDoc.Item(I_lstDoc) & ".xlsx"
                         ' Parts of the date are not zero-padded, so month 3 gives "_3_", not
                         ' "_03_". The final message builds the same folder name.
-                        fileDir = expfile & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                        fileDir = expfile & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                         ' Only "1" and "2" have their own prefix. Any other Num gets the "БП"
                         ' prefix.
@@ -266,7 +266,7 @@ Partial Module L_Аналитика
 
                     conn.Close()
                     L_Выполнение_ПБ.Close()
-                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now) & "\")
+                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) & "\")
                 Else
                     MsgBox("Нет данных!!!")
                 End If

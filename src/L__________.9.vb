@@ -48,7 +48,7 @@ Partial Module L_Аналитика
                 ' started and no file is written.
                 If iRazd <> 0 Then
                     'наличие данных
-                    SaveFileName = Year(Now) & "_" & Month(Now) & "_" & Day(Now) 'формирование пути сохраняемого файла
+                    SaveFileName = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) 'формирование пути сохраняемого файла
                     StrSQLe = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование " & _
                              " FROM (с_Вход INNER JOIN Словарь_СубъектовРФ ON с_Вход.КодСубъектаРФ = Словарь_СубъектовРФ.КодСубъектаРФ)" & _
                              " INNER JOIN Сп_ПериодОтчёта ON с_Вход.Период = Сп_ПериодОтчёта.КодПериодаОтчёта;"
@@ -66,7 +66,7 @@ Partial Module L_Аналитика
                         FillFileName = DirCurrent & "\Шаблоны\" & name_file(y) & ".xlsx" 'путь к файлу-шаблону
                         ' The dated folder uses year, month and day without zero padding. The
                         ' completion message builds the same name again from Now.
-                        Dim SaveFielName As String = DirCurrent & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now) 'полный путь к выходному файлу
+                        Dim SaveFielName As String = DirCurrent & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) 'полный путь к выходному файлу
                         If Num = "1" Then
                             ' Dropping the last 13 characters removes "_СВОД_субъект" from the
                             ' template name, leaving "8_Прекращение права пользования" after the
@@ -187,7 +187,7 @@ Partial Module L_Аналитика
                     appXL = Nothing 'мусор
                     cn.Close() 'закрытие соединения
                     L_Выполнение_ПБ.Close() ' Закрытие формы прогресса
-                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now) & "\") 'сообщение о месте сохранения файлов
+                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) & "\") 'сообщение о месте сохранения файлов
                 Else
                     'нет данных
                     MsgBox("Нет данных!!!")

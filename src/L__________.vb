@@ -28,7 +28,7 @@ Partial Module L_Аналитика
                 myDir = System.IO.Directory.GetCurrentDirectory()
 
                 Dim newFolder As String
-                newFolder = myDir & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                newFolder = myDir & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                 Dim TekFile As String
 
@@ -139,7 +139,7 @@ Partial Module L_Аналитика
                 ' With no detail rows, nothing is written and the existing output file has already
                 ' been deleted.
                 If nowKolVo <> 0 Then
-                    myYear = Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                    myYear = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                     'Создание объекта ексель - файл ексель будет создаваться в оперативной памяти
                     Dim myExc As Object

@@ -363,7 +363,7 @@ Partial Module L_Аналитика
 
                 If stCopyInFile <> 0 Then
                     Dim NewUplDateD As String
-                    NewUplDateD = Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                    NewUplDateD = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
                     stLinkCellsK = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование  " _
                     & "FROM (с_Вход INNER JOIN Словарь_СубъектовРФ ON с_Вход.КодСубъектаРФ = Словарь_СубъектовРФ.КодСубъектаРФ) INNER " _
                     & "JOIN Сп_ПериодОтчёта ON с_Вход.Период = Сп_ПериодОтчёта.КодПериодаОтчёта;"
@@ -391,7 +391,7 @@ Partial Module L_Аналитика
                         mydir = stCat + "\Шаблоны\" & TemplatesFileNAme(f) & ".xlsx"
                         ' The folder name is year_month_day with no zero padding. It has to match
                         ' the path shown in the final message.
-                        stCatOutIn = stCat & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                        stCatOutIn = stCat & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
 
                         ' Num "1" maps to аренда, "2" to ПБП and any other value to БП, as in the
@@ -515,7 +515,7 @@ Partial Module L_Аналитика
                     cn.Close()
 
                     L_Выполнение_ПБ.Close()
-                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now) & "\")
+                    MsgBox("Файлы сохранены в папку \Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) & "\")
 
                 Else
                     MsgBox("Нет данных!!!")
