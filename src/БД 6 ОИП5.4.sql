@@ -203,7 +203,8 @@ CREATE TABLE Сп_ОснованияПрекращения (
 
 -- Saved queries --------------------------------------------------------------------------------
 
--- Top-level use types of the contract form's checkboxes, named as in ПереченьВидовИспользования.
+-- The 19 top-level use types (the contract form's checkboxes). The contract list filters
+-- ПереченьВидовИспользования by these names, once with and once without their first two characters.
 CREATE VIEW Сп_ВидИcпользованияЛесовЧ1 AS
 SELECT КодВидИcпользованияЛесов, '- ' || Наименование AS Наименование
 FROM Сп_ВидИcпользованияЛесов WHERE КодВидИcпользованияЛесов LIKE '__000';
