@@ -2,9 +2,6 @@
 ' It opens the program's database, an SQLite file, through Mono.Data.Sqlite, and translates the
 ' Jet SQL that the program uses into SQLite SQL. Dates are kept as the text 'yyyy-MM-dd HH:mm:ss'
 ' in DATETIME columns, Yes/No columns as BOOLEAN 0/1.
-Option Strict Off
-Option Explicit On
-
 Imports System.Data.Common
 Imports System.Globalization
 Imports System.Text
@@ -290,12 +287,17 @@ Namespace Global.System.Data.OleDb
             Return Reader.IsDBNull(ordinal)
         End Function
 
+        ' SQLite reads a parenthesized join as a subquery and names a column that occurs in two
+        ' of its tables "name:1"; Jet names it "name".
         Public Overrides Function GetName(ordinal As Integer) As String
-            Return Reader.GetName(ordinal)
+            Return Regex.Replace(Reader.GetName(ordinal), ":\d+$", "")
         End Function
 
         Public Overrides Function GetOrdinal(name As String) As Integer
-            Return Reader.GetOrdinal(name)
+            For i As Integer = 0 To FieldCount - 1
+                If String.Equals(GetName(i), name, StringComparison.OrdinalIgnoreCase) Then Return i
+            Next
+            Throw New IndexOutOfRangeException(name)
         End Function
 
         Public Overrides Function GetFieldType(ordinal As Integer) As Type
