@@ -3,7 +3,6 @@
 ' Only the members the program calls are here; the workbooks are handled by ClosedXML, and
 ' QueryTables run their SQL through the OleDb stand-in.
 Imports System.Data.OleDb
-Imports System.IO
 Imports System.Runtime.InteropServices
 Imports ClosedXML.Excel
 
@@ -293,7 +292,8 @@ Namespace Excel
 
         ''' <summary>
         ''' Runs the query and puts a row of field names and then the records at the destination,
-        ''' inserting as many whole rows (xlInsertEntireRows), so what stood there moves down.
+        ''' inserting as many whole rows, so what stood there moves down: the xlInsertEntireRows (2) that
+        ''' the program sets as RefreshStyle, the only style it uses.
         ''' </summary>
         Public Function Refresh(Optional BackgroundQuery As Object = Nothing) As Boolean
             Dim names As New List(Of String)
@@ -313,6 +313,8 @@ Namespace Excel
             End Using
             Dim ws = destination.Ws
             ws.Sheet.Row(destination.Row1).InsertRowsAbove(records.Count + 1)
+            ' The new rows come plain, not in the format of the row above them.
+            ws.Sheet.Rows(destination.Row1, destination.Row1 + records.Count).Clear(XLClearOptions.AllFormats)
             For f As Integer = 0 To names.Count - 1
                 ws.Cells(destination.Row1, destination.Col1 + f).Value = names(f)
                 For r As Integer = 0 To records.Count - 1
