@@ -3,9 +3,9 @@
 ''' </summary>
 Public Class L_Выполнение_ПБ
 
-    ' Отчёт работает в потоке окон, не отдавая его, поэтому новый текст рисуется сразу.
+    ' Отчёт работает в потоке окон, не отдавая его: окно и новый текст прорисовываются здесь же.
     Private Sub LabelFile_TextChanged(sender As Object, e As EventArgs) Handles LabelFile.TextChanged
-        Me.Refresh()
+        Application.DoEvents()
     End Sub
 
 End Class
