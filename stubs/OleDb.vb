@@ -30,13 +30,6 @@ Namespace Global.System.Data.OleDb
             Me.ConnectionString = connectionString
         End Sub
 
-        Public ReadOnly Property State As ConnectionState
-            Get
-                If Sqlite Is Nothing Then Return ConnectionState.Closed
-                Return ConnectionState.Open
-            End Get
-        End Property
-
         Public Sub Open()
             If Sqlite IsNot Nothing Then Throw New InvalidOperationException("The connection is already open.")
             ' Data Source='path' (Jet) or Data Source=path (ACE); the other keys are ignored.
@@ -110,36 +103,29 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Class
 
+    ' Parameters are bound by position, as Jet binds them; their names are not used.
     Public Class OleDbParameter
-        Public Property ParameterName As String
         Public Property OleDbType As OleDbType
         Public Property Value As Object
-
-        Public Sub New(name As String, value As Object)
-            ParameterName = name
-            Me.Value = value
-        End Sub
     End Class
 
     Public Class OleDbParameterCollection
         Inherits ObjectModel.Collection(Of OleDbParameter)
 
         Public Overloads Function Add(name As String, type As OleDbType) As OleDbParameter
-            Dim p As New OleDbParameter(name, Nothing)
-            p.OleDbType = type
+            Dim p As New OleDbParameter With {.OleDbType = type}
             Add(p)
             Return p
         End Function
 
         Public Function AddWithValue(name As String, value As Object) As OleDbParameter
-            Dim p As New OleDbParameter(name, value)
+            Dim p As New OleDbParameter With {.Value = value}
             Add(p)
             Return p
         End Function
     End Class
 
     Public Class OleDbCommand
-        Implements IDisposable
 
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
@@ -175,9 +161,6 @@ Namespace Global.System.Data.OleDb
                 Throw
             End Try
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
 
         ' Translates the SQL and binds the parameters in the order of the "?" marks.
         Private Function MakeCommand() As SqliteCommand
@@ -390,8 +373,8 @@ Namespace Global.System.Data.OleDb
             RegexOptions.Compiled)
         Private Shared ReadOnly DateText As String = "yyyy-MM-dd HH:mm:ss"
 
-        ' Returns the SQLite text. targets gets, for each "?" in order, the "table.column" it is
-        ' written into (an UPDATE's SET or an INSERT's VALUES), or "".
+        ' Returns the SQLite text. targets gets, for each "?" in order, the declared type of the
+        ' column it is written into (by an UPDATE's SET or an INSERT's VALUES), or "".
         Public Shared Function Translate(sql As String, conn As OleDbConnection, targets As List(Of String)) As String
             Dim t As New List(Of String)
             For Each m As Match In TokenPattern.Matches(sql)
