@@ -32,8 +32,8 @@ Public Class Sandbox
                 End Using
             Next
         End Using
-        For Each template In Directory.GetFiles(Path.Combine(RepoRoot, "src", "Шаблоны"))
-            Directory.CreateDirectory(Path.Combine(Folder, "Шаблоны"))
+        Directory.CreateDirectory(Path.Combine(Folder, "Шаблоны"))
+        For Each template In Directory.EnumerateFiles(Path.Combine(RepoRoot, "src"), "*.xlsx", SearchOption.AllDirectories)
             File.Copy(template, Path.Combine(Folder, "Шаблоны", Path.GetFileName(template)))
         Next
         Environment.CurrentDirectory = Folder
