@@ -32,8 +32,9 @@ Public Class Sandbox
                 End Using
             Next
         End Using
+        Dim templates = Path.Combine(RepoRoot, "src", "Шаблоны")
         Directory.CreateDirectory(Path.Combine(Folder, "Шаблоны"))
-        For Each template In Directory.EnumerateFiles(Path.Combine(RepoRoot, "src"), "*.xlsx", SearchOption.AllDirectories)
+        For Each template In If(Directory.Exists(templates), Directory.GetFiles(templates), {})
             File.Copy(template, Path.Combine(Folder, "Шаблоны", Path.GetFileName(template)))
         Next
         Environment.CurrentDirectory = Folder
