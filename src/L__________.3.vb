@@ -60,7 +60,7 @@ Partial Module L_Аналитика
                 Dim strOrgAnalit As String = ""
                 ' Month and day are not zero-padded, so a single-digit month or day gives a
                 ' one-digit part in the folder name.
-                Dim path_t As String = pathFiles & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Day(Now)
+                Dim path_t As String = pathFiles & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
                 Dim path1 As String = pathFiles & "\Шаблоны\6-ОИП_Отчет по договору.xlsx"
                 'проверка наличия файла
                 If Dir(path1, vbNormal) = "" Then

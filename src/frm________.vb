@@ -127,7 +127,7 @@ Public Class frmДоговоры
                     conDB.Close()
                 End Try
             End Using
-            dtGrid.Rows.Remove(dtGrid.Rows(ind))
+            bsGrid.RemoveAt(ind) ' через источник: под Mono Rows.Remove не удаляет привязанную строку из таблицы
             ' The row that moved up into the deleted position gets selected. When the last row was
             ' deleted, ind equals Count and nothing is selected.
             If (dtGrid.Rows.Count <> 0 And ind < dtGrid.Rows.Count) Then

@@ -32,7 +32,7 @@ Module m_Functions
         Using cnt As New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
             Try
                 cnt.Open()
-                Dim command As New OleDbCommand("SELECT DISTINCT S1.НаименованиеЛесничества, LP.ОПФ_краткое, LP.Лесопользователь, DG.КодСубъектаРФ, DG.КодЛесничества, DG.НомерДоговора, " +
+                Dim command As New OleDbCommand("SELECT DISTINCT S1.НаименованиеЛесничества, LP.ОПФ_краткое, LP.Лесопользователь, DG.КодСубъектаРФ AS КодСубъектаРФ, DG.КодЛесничества AS КодЛесничества, DG.НомерДоговора, " +
                                                 "DG.ДатаДоговора, DG.Id_LP, DG.КодВидПраваПользования, SP.ВидПраваПользования, DG.SqrAll, DG.ПереченьВидовИспользования, " +
                                                 "IIf(PR.КодОснованияПрекращения Is Null,'','Да') AS Прекращен " +
                                                 "FROM РеестрЛесопользователей AS LP INNER JOIN (((Словарь_Лесничеств AS S1 INNER JOIN Договоры AS DG ON (S1.КодЛесничества = DG.КодЛесничества) AND " +
@@ -47,10 +47,6 @@ Module m_Functions
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при загрузке договоров")
             End Try
         End Using
-        ' Строки таблицы меняет форма договора после правки
-        For Each col As DataColumn In tbl.Columns
-            col.ReadOnly = False
-        Next
         If Параметры.ds.Tables.Contains("Договоры") Then Параметры.ds.Tables.Remove("Договоры")
         Параметры.ds.Tables.Add(tbl)
 
@@ -61,7 +57,7 @@ Module m_Functions
     End Sub
 
     ''' <summary>
-    ''' Пишет в Договоры.ПереченьВидовИспользования виды использования договора (по строке на вид,
+    ''' Пишет в Договоры.ПереченьВидовИспользования виды использования договора (через "; ",
     ''' имена из Сп_ВидИcпользованияЛесовЧ1) по тому же правилу, что и m_ЗаполнитьВид_dtGrid:
     ''' 01000 - заполнен ВсегоУстВсего, другие - площадь или ежегодный объем. Возвращает "" или
     ''' текст ошибки.
@@ -88,7 +84,7 @@ Module m_Functions
                 End Using
 
                 command = New OleDbCommand("UPDATE Договоры SET ПереченьВидовИспользования=? WHERE " & keys, cnt)
-                command.Parameters.AddWithValue("?", String.Join(vbCrLf, names))
+                command.Parameters.AddWithValue("?", String.Join("; ", names))
                 m_ПараметрыДоговора(command, codeSub, ForestCode, cdNum, dateDog)
                 command.ExecuteNonQuery()
                 Return ""
