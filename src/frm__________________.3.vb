@@ -157,7 +157,7 @@ Partial Public Class frmВводПравкаДоговора
         End Try
     End Sub
 
-    Private Sub btn_Close_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Close_Click(sender As Object, e As EventArgs) Handles btn_Close.Click
         Me.Close()
     End Sub
 
@@ -175,8 +175,10 @@ Partial Public Class frmВводПравкаДоговора
 
             Me.Text = nameMode & " договора"
             lbl_CaptionForm.Text = nameMode & " договора"
-            m_ОбновитьСписки()
+            ' The leaseholders are loaded first: binding the forestry combo refills the leaseholder
+            ' list from them.
             m_Functions.m_ОбновитьРеестрЛесопользователей()
+            m_ОбновитьСписки()
             m_Functions.m_ОбновитьЛеспользователей_ВводДоговора(Me, "")
             ' Contract dates are limited to the end of the current year.
             datepicker_ДатаДоговора.MaxDate = New Date(Year(Now), 12, 31)
@@ -340,7 +342,8 @@ Partial Public Class frmВводПравкаДоговора
                     sqlCommand.Parameters.AddWithValue("НомерДоговора", If(cdNum, ""))
                     strConn.Open()
                     txtbox_НомерДоговора.Text = cdNum
-                    datepicker_ДатаДоговора.Text = cdDate
+                    ' Dates go in through Value: Mono's picker parses Text only in its own display format.
+                    datepicker_ДатаДоговора.Value = CDate(cdDate)
                     Dim row As OleDb.OleDbDataReader = sqlCommand.ExecuteReader
 
                     ' If no row matches, the fields keep their cleared state and _saveStep2 stays
@@ -355,10 +358,10 @@ Partial Public Class frmВводПравкаДоговора
                         pravPol = row.Item(6).ToString
 
                         txtbox_НомерГосРегистр.Text = row.Item(7).ToString
-                        If row.Item(8).ToString <> "" Then datepicker_ДатаГосРег.Text = row.Item(8).ToString
+                        If row.Item(8).ToString <> "" Then datepicker_ДатаГосРег.Value = CDate(row.Item(8))
 
                         txtbox_НомерАктаПриема.Text = row.Item(9).ToString
-                        If row.Item(10).ToString <> "" Then datepicker_ДатаАктПриема.Text = row.Item(10).ToString
+                        If row.Item(10).ToString <> "" Then datepicker_ДатаАктПриема.Value = CDate(row.Item(10))
 
                         chbox_ПроектОсвоен.CheckState = IIf(row.Item(11), CheckState.Checked, CheckState.Unchecked)
 
@@ -371,7 +374,7 @@ Partial Public Class frmВводПравкаДоговора
                             razrab = Trim(row.Item(13).ToString)
                         End If
 
-                        If row.Item(14).ToString <> "" Then datepicker_ДатаПоложЗакл.Text = row.Item(14).ToString
+                        If row.Item(14).ToString <> "" Then datepicker_ДатаПоложЗакл.Value = CDate(row.Item(14))
 
 
                         checkbox_ДальГа.CheckState = IIf(row.Item(15), CheckState.Checked, CheckState.Unchecked)
@@ -379,7 +382,7 @@ Partial Public Class frmВводПравкаДоговора
                         checkbox_ЗаключенНовСрок.CheckState = IIf(row.Item(17), CheckState.Checked, CheckState.Unchecked)
 
                         If row.Item(18).ToString <> "" Then txtbox_НомерДоговораСтар.Text = row.Item(18).ToString
-                        If row.Item(19).ToString <> "" Then datepicker_ДатаДоговораСтар.Text = row.Item(19).ToString
+                        If row.Item(19).ToString <> "" Then datepicker_ДатаДоговораСтар.Value = CDate(row.Item(19))
                         If row.Item(20).ToString <> "" Then osnPredStar = row.Item(20).ToString
 
                     End While

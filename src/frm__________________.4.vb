@@ -2,7 +2,7 @@ Partial Public Class frmВводПравкаДоговора
     Inherits System.Windows.Forms.Form
 
 #Region "   Обрабатываем ввод"
-    Private Sub dtGrid_3_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dtGrid_3_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles VolumesGrid.CellValueChanged
         Try
             Dim ss As Double
             Dim dd As Double
@@ -84,7 +84,7 @@ Partial Public Class frmВводПравкаДоговора
         End Try
     End Sub
 
-    Private Sub dtGrid_5_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dtGrid_5_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dtGrid_5.CellValueChanged
         Try
             Dim s, r As Double
             Dim jjjj As Integer = 99
@@ -206,7 +206,7 @@ Partial Public Class frmВводПравкаДоговора
                             '*****
                             If item Like "*Дата*" Or item = "dt" Then
                                 ss = ss & IIf(ss = "", convertDate(ds.Tables(dtName).Rows(i1).Item(item)), ", " & convertDate(ds.Tables(dtName).Rows(i1).Item(item)))
-                            ElseIf New String() {"КодСубъектаРФ", "КодЛесничества", "НомерДоговора", "КодВидИcпользованияЛесов", "КодВидИcпользованияЛесов", "КодВидыНарушений", _
+                            ElseIf New String() {"КодСубъектаРФ", "КодЛесничества", "НомерДоговора", "КодВидИcпользованияЛесов", "КодВидыМероприятий", "КодВидыНарушений", _
                                     "КодПериодаАП", "КодХарактеристики", "КодОснованияПрекращения"}.Contains(item) Then
                                 ' OLE DB binds "?" placeholders by position, not by name, so
                                 ' parameters must be added in the same order as the columns
@@ -259,7 +259,7 @@ Partial Public Class frmВводПравкаДоговора
         End Using
     End Function
 
-    Private Sub btn_0_СохранитьДанные_Click(sender As Object, e As EventArgs)
+    Private Sub btn_0_СохранитьДанные_Click(sender As Object, e As EventArgs) Handles btn_0_СохранитьДанные.Click
         Call m_Сохранить_Main(True)
     End Sub
 

@@ -219,7 +219,8 @@ Partial Public Class frmВводПравкаДоговора
             End Try
         End Using
     End Function
-    Private Sub btn_СохранитьДанные_Click(sender As Object, e As EventArgs)
+    Private Sub btn_СохранитьДанные_Click(sender As Object, e As EventArgs) Handles btn_2_СохранитьДанные.Click, btn_3_СохранитьДанные.Click, _
+                btn_4_СохранитьДанные.Click, btn_5_СохранитьДанные.Click, btn_6_СохранитьДанные.Click, btn_7_СохранитьДанные.Click, btn_8_СохранитьДанные.Click
         Try
             Dim mMessage As String = m_СохранитьДанные(Me.tableName_Tbles(sender.Tag), Параметры.codeSub, ForestCode, cdNum, cdDate)
             If mMessage = "" Then
@@ -259,7 +260,7 @@ Partial Public Class frmВводПравкаДоговора
         Catch ex As Exception : MsgBox("Ошибка при проверке Видов Использования", MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
-    Private Sub chbox_ПроектОсвоен_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chbox_ПроектОсвоен_CheckedChanged(sender As Object, e As EventArgs) Handles chbox_ПроектОсвоен.CheckedChanged
         Try
             ' Toggling the option in either direction clears both project dates and the developer
             ' text. Re-enabling it starts with empty fields.
@@ -273,8 +274,10 @@ Partial Public Class frmВводПравкаДоговора
         Catch ex As Exception : MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "При изменении Проекта освоения")
         End Try
     End Sub
-    Private Sub n_ОчиститьПлощДальГа()
+    Private Sub n_ОчиститьПлощДальГа() Handles checkbox_ДальГа.CheckedChanged
         Try
+            ' Разделы еще не загружены (форма открывается): красить нечего.
+            If dtGrid_2.DataSource Is Nothing Then Exit Sub
             Dim myRowsIndexByGrid_2 As Integer : Dim myRowsIndexMainTbl_1 As Integer : Dim myRowsIndexMainTbl_2 As Integer
             Dim myValue As Double = 0 : Dim myValue2 As Double = 0
             ' Both options are on, so row 1170 is cleared, locked and greyed. The DataTable row
@@ -317,7 +320,7 @@ Partial Public Class frmВводПравкаДоговора
         Catch ex As Exception : MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибки при очистки площади ДальГа")
         End Try
     End Sub
-    Private Sub tabcntrl_Pages_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub tabcntrl_Pages_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tabcntrl_Pages.SelectedIndexChanged
         Try
             Dim myColumnsKod As New List(Of String) From {"КодСубъектаРФ", "КодЛесничества", "НомерДоговора", "ДатаДоговора", "Наименование", "КодСтроки", "ПлощадьРубокУстан", "ПлощадьФакИспольз"}
             Dim mIndex As Integer = sender.SelectedIndex
@@ -335,7 +338,8 @@ Partial Public Class frmВводПравкаДоговора
             MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
-    Private Sub datepicker_ValueChanged(sender As Object, e As System.EventArgs) Handles datepicker_ДатаДоговораСтар.ValueChanged
+    Private Sub datepicker_ValueChanged(sender As Object, e As System.EventArgs) Handles datepicker_ДатаДоговораСтар.ValueChanged, _
+                datepicker_ДатаДоговора.ValueChanged, datepicker_ДатаГосРег.ValueChanged, datepicker_ДатаАктПриема.ValueChanged, datepicker_СрокОсвоен.ValueChanged, datepicker_ДатаПоложЗакл.ValueChanged
         Dim tempDTP As DateTimePicker = CType(sender, DateTimePicker)
         ' Choosing a date puts the visible format back after a clear, so the picked date shows and
         ' is saved again.

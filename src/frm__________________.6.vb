@@ -28,7 +28,7 @@ Partial Public Class frmВводПравкаДоговора
 
 #Region "Лесопользователи"
 
-    Private Sub btn_ИнфоЛесопользователь_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_ИнфоЛесопользователь_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ИнфоЛесопользователь.Click
         Try
             If Not cmbox_Лесопользователь.SelectedValue Is Nothing Then
                 ' A selected value of "0" is treated the same as no selection.
@@ -52,7 +52,7 @@ Partial Public Class frmВводПравкаДоговора
         End Try
     End Sub
 
-    Private Sub btn_ДобавитьЛесопользователь_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_ДобавитьЛесопользователь_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ДобавитьЛесопользователь.Click
         Try
             Dim l_frmЛесопользователи As New frmЛесопользователи
             ' With no forestry selected, SelectedValue is Nothing and ToString throws; the Catch
@@ -77,7 +77,8 @@ Partial Public Class frmВводПравкаДоговора
 #Region "Обработчики кнопок/элементов для очистки данных"
 
 
-    Private Sub btn_2_ОчиститьДанные_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_2_ОчиститьДанные_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_2_ОчиститьДанные.Click, btn_3_ОчиститьДанные.Click, _
+                btn_4_ОчиститьДанные.Click, btn_5_ОчиститьДанные.Click, btn_6_ОчиститьДанные.Click, btn_7_ОчиститьДанные.Click, btn_8_ОчиститьДанные.Click
         ' The button's Tag must hold an index into tableName_Tbles.
         m_ОчиститьДанные(sender.Tag)
     End Sub
@@ -197,7 +198,7 @@ Partial Public Class frmВводПравкаДоговора
 
 #End Region
 
-    Private Sub cmbox_ВидПользования_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbox_ВидПользования_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbox_ВидПользования.SelectedValueChanged
         Try
             If cmbox_ВидПользования.Items.Count > 0 Then
                 ' While ДальГа is checked the term list is left as it is.
@@ -276,7 +277,7 @@ Partial Public Class frmВводПравкаДоговора
         Return False
     End Function
 
-    Private Sub cmbox_Лесничество_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbox_Лесничество_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbox_Лесничество.SelectedValueChanged
         Try
 
             If cmbox_Лесничество.Items.Count <> 0 Then

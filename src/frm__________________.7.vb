@@ -286,9 +286,10 @@ Partial Public Class frmВводПравкаДоговора
                 boolCheck = False
                 strNameTab = IIf(bolDre, "ОбъемыЗаготовкиДревесины", "ОбъемыЗаготовкиНеДревесины")
 
-                ' The control name from its seventh character on is used both as the usage-type
-                ' code and as the label suffix, so renaming a checkbox breaks both lookups.
-                intIndIsolRaw = ds.Tables(strNameTab).Rows.IndexOf(ds.Tables(strNameTab).Select(String.Format("КодВидИcпользованияЛесов='{0}'", chb.Name.Substring(6)))(0))
+                ' The checkbox name after "ItemCheckBox" (its 13th character on) is the usage-type
+                ' code, and the label is "ItemLabel" with the same code, so renaming a checkbox
+                ' breaks both lookups.
+                intIndIsolRaw = ds.Tables(strNameTab).Rows.IndexOf(ds.Tables(strNameTab).Select(String.Format("КодВидИcпользованияЛесов='{0}'", chb.Name.Substring(12)))(0))
                 If Not intIndIsolRaw = -1 Then
                     If bolDre Then
                         ' DBNull.ToString gives "", so a null cell counts as unused. A non-timber
@@ -298,7 +299,7 @@ Partial Public Class frmВводПравкаДоговора
                         boolCheck = Not ds.Tables(strNameTab).Rows(intIndIsolRaw).Item("ПлощадьУстан").ToString = "" _
                           Or Not ds.Tables(strNameTab).Rows(intIndIsolRaw).Item("ОбъёмУстанЕжегод").ToString = ""
                     End If
-                    CType(TableLayoutPanel_1_ВидИспользования.Controls.Item("lbl_" + chb.Name.Substring(6)), Label).ForeColor = IIf(boolCheck, Color.Black, Color.Gray)
+                    CType(TableLayoutPanel_1_ВидИспользования.Controls.Item("ItemLabel" + chb.Name.Substring(12)), Label).ForeColor = IIf(boolCheck, Color.Black, Color.Gray)
                     ' This overwrites the user's checkbox states from the volume tables. It runs
                     ' before the section 4 checks and before the step-4 flag is computed.
                     chb.CheckState = IIf(boolCheck, CheckState.Checked, CheckState.Unchecked)

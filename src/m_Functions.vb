@@ -145,7 +145,7 @@ Module m_Functions
     ''' Заполняет список лесопользователей формы договора теми, кто есть в лесничестве договора (или
     ''' во всех, "00"), и выбирает s, если он задан (Id_LP).
     ''' </summary>
-    Public Sub m_ОбновитьЛеспользователей_ВводДоговора(ByVal frm As Object, ByVal s As String)
+    Public Sub m_ОбновитьЛеспользователей_ВводДоговора(ByVal frm As frmВводПравкаДоговора, ByVal s As String)
         Dim codeLes As String = frm.ForestCode
         If codeLes = "" Then codeLes = frm.cmbox_Лесничество.SelectedValue.ToString
         Dim view As DataView = Параметры.ds.Tables("РеестрЛесопользователей").Copy.DefaultView
