@@ -29,6 +29,8 @@ Partial Class frmГлавная
         Me.cmbox_ГодR = New System.Windows.Forms.ComboBox()
         Me.lbl_Период = New System.Windows.Forms.Label()
         Me.cmbox_ПериодR = New System.Windows.Forms.ComboBox()
+        Me.btn_Договоры = New System.Windows.Forms.Button()
+        Me.btn_ДоговорыПрекращенные = New System.Windows.Forms.Button()
         Me.btn_Выход = New System.Windows.Forms.Button()
         Me.lbl_Организация = New System.Windows.Forms.Label()
         Me.tbltPanel_Base.SuspendLayout()
@@ -47,6 +49,8 @@ Partial Class frmГлавная
         Me.tbltPanel_Base.Controls.Add(Me.cmbox_ГодR, 1, 2)
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Период, 0, 3)
         Me.tbltPanel_Base.Controls.Add(Me.cmbox_ПериодR, 1, 3)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Договоры, 1, 4)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_ДоговорыПрекращенные, 1, 5)
         Me.tbltPanel_Base.Controls.Add(Me.btn_Выход, 1, 9)
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Организация, 0, 10)
         Me.tbltPanel_Base.SetColumnSpan(Me.lbl_Организация, 2)
@@ -117,6 +121,22 @@ Partial Class frmГлавная
         Me.cmbox_ПериодR.Name = "cmbox_ПериодR"
         Me.cmbox_ПериодR.TabIndex = 4
         '
+        'btn_Договоры
+        '
+        Me.btn_Договоры.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Договоры.Name = "btn_Договоры"
+        Me.btn_Договоры.TabIndex = 5
+        Me.btn_Договоры.Text = "Договоры"
+        Me.btn_Договоры.UseVisualStyleBackColor = True
+        '
+        'btn_ДоговорыПрекращенные
+        '
+        Me.btn_ДоговорыПрекращенные.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_ДоговорыПрекращенные.Name = "btn_ДоговорыПрекращенные"
+        Me.btn_ДоговорыПрекращенные.TabIndex = 6
+        Me.btn_ДоговорыПрекращенные.Text = "Прекращенные договоры"
+        Me.btn_ДоговорыПрекращенные.UseVisualStyleBackColor = True
+        '
         'btn_Выход
         '
         Me.btn_Выход.Dock = System.Windows.Forms.DockStyle.Fill
@@ -158,6 +178,8 @@ Partial Class frmГлавная
     Friend WithEvents cmbox_ГодR As ComboBox
     Friend WithEvents lbl_Период As Label
     Friend WithEvents cmbox_ПериодR As ComboBox
+    Friend WithEvents btn_Договоры As Button
+    Friend WithEvents btn_ДоговорыПрекращенные As Button
     Friend WithEvents btn_Выход As Button
     Friend WithEvents lbl_Организация As Label
 End Class

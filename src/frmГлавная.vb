@@ -119,6 +119,16 @@ Public Class frmГлавная
         m_ЗаписатьВыбор()
     End Sub
 
+    Private Sub btn_Договоры_Click(sender As Object, e As EventArgs) Handles btn_Договоры.Click
+        frmДоговоры.Show()
+        Me.Hide()
+    End Sub
+
+    Private Sub btn_ДоговорыПрекращенные_Click(sender As Object, e As EventArgs) Handles btn_ДоговорыПрекращенные.Click
+        frmДоговорыПрекращенные.Show()
+        Me.Hide()
+    End Sub
+
     Private Sub btn_Выход_Click(sender As Object, e As EventArgs) Handles btn_Выход.Click
         Me.Close()
     End Sub

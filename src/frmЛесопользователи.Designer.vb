@@ -66,10 +66,11 @@ Partial Class frmЛесопользователи
         Me.tbltPanel_Base.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tbltPanel_Base.Name = "tbltPanel_Base"
         Me.tbltPanel_Base.Padding = New System.Windows.Forms.Padding(10)
-        Me.tbltPanel_Base.RowCount = 9
+        Me.tbltPanel_Base.RowCount = 10
         For i = 0 To 8
             Me.tbltPanel_Base.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
         Next
+        Me.tbltPanel_Base.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.tbltPanel_Base.TabIndex = 0
         '
         'lbl_Лесопользователь
