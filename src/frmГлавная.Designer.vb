@@ -30,6 +30,7 @@ Partial Class frmГлавная
         Me.lbl_Период = New System.Windows.Forms.Label()
         Me.cmbox_ПериодR = New System.Windows.Forms.ComboBox()
         Me.btn_Выход = New System.Windows.Forms.Button()
+        Me.btn_Отчеты = New System.Windows.Forms.Button()
         Me.lbl_Организация = New System.Windows.Forms.Label()
         Me.tbltPanel_Base.SuspendLayout()
         Me.SuspendLayout()
@@ -48,6 +49,7 @@ Partial Class frmГлавная
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Период, 0, 3)
         Me.tbltPanel_Base.Controls.Add(Me.cmbox_ПериодR, 1, 3)
         Me.tbltPanel_Base.Controls.Add(Me.btn_Выход, 1, 9)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Отчеты, 1, 6)
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Организация, 0, 10)
         Me.tbltPanel_Base.SetColumnSpan(Me.lbl_Организация, 2)
         Me.tbltPanel_Base.Dock = System.Windows.Forms.DockStyle.Fill
@@ -125,6 +127,14 @@ Partial Class frmГлавная
         Me.btn_Выход.Text = "Выход"
         Me.btn_Выход.UseVisualStyleBackColor = True
         '
+        'btn_Отчеты
+        '
+        Me.btn_Отчеты.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Отчеты.Name = "btn_Отчеты"
+        Me.btn_Отчеты.TabIndex = 12
+        Me.btn_Отчеты.Text = "Отчёты"
+        Me.btn_Отчеты.UseVisualStyleBackColor = True
+        '
         'lbl_Организация
         '
         Me.lbl_Организация.Dock = System.Windows.Forms.DockStyle.Fill
@@ -160,4 +170,5 @@ Partial Class frmГлавная
     Friend WithEvents cmbox_ПериодR As ComboBox
     Friend WithEvents btn_Выход As Button
     Friend WithEvents lbl_Организация As Label
+    Friend WithEvents btn_Отчеты As Button
 End Class

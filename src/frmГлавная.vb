@@ -119,6 +119,11 @@ Public Class frmГлавная
         m_ЗаписатьВыбор()
     End Sub
 
+    Private Sub btn_Отчеты_Click(sender As Object, e As EventArgs) Handles btn_Отчеты.Click
+        L_Отчеты.Show()
+        Me.Hide()
+    End Sub
+
     Private Sub btn_Выход_Click(sender As Object, e As EventArgs) Handles btn_Выход.Click
         Me.Close()
     End Sub

@@ -42,4 +42,62 @@ Module m_Control
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Удаляет строки разделов, в которых все данные пусты или равны нулю (ключ договора, коды и
+    ''' dt данными не считаются).
+    ''' </summary>
+    Public Sub m_УдаляемПустыеНулевые()
+        Using cnt As New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
+            Try
+                cnt.Open()
+                For Each nameTable As String In {"ОбъемыМероприятий", "Нарушения", "Прекращение", "ОбъемыЗаготовкиНеДревесины", "ОбъемыЗаготовкиДревесины", "Характеристика", "АренднаяПлата"}
+                    Dim empty As New List(Of String)
+                    Dim reader As OleDbDataReader = New OleDbCommand("SELECT * FROM " & nameTable & " WHERE 1=0", cnt).ExecuteReader()
+                    For i As Integer = 0 To reader.FieldCount - 1
+                        Dim name As String = reader.GetName(i)
+                        If Not name.StartsWith("Код") AndAlso name <> "НомерДоговора" AndAlso name <> "ДатаДоговора" AndAlso name <> "dt" Then
+                            empty.Add("(" & name & " Is Null OR " & name & "=0)")
+                        End If
+                    Next
+                    reader.Close()
+                    Dim clean As New OleDbCommand("DELETE FROM " & nameTable & " WHERE " & Join(empty.ToArray, " AND "), cnt)
+                    clean.ExecuteNonQuery()
+                Next
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при удалении пустых строк разделов")
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Контроль перед сводной формой 6-ОИП: каждый договор выбранного субъекта (и лесничества)
+    ''' должен иметь вид права пользования 1-3 (лист сводной формы), общую площадь участка и виды
+    ''' использования лесов. Возвращает s с добавленным перечнем ошибок, то есть s, если ошибок нет.
+    ''' </summary>
+    Public Function m_ЗаполнитьКонтроль(ByVal s As String) As String
+        Dim tbl As New DataTable
+        Using cnt As New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
+            cnt.Open()
+            Dim command As New OleDbCommand("SELECT Словарь_Лесничеств.НаименованиеЛесничества, Договоры.НомерДоговора, Договоры.ДатаДоговора, Договоры.КодВидПраваПользования, " &
+                                            "Договоры.SqrAll, Договоры.ПереченьВидовИспользования FROM Договоры INNER JOIN Словарь_Лесничеств ON (Договоры.КодСубъектаРФ = Словарь_Лесничеств.КодСубъектаРФ) " &
+                                            "AND (Договоры.КодЛесничества = Словарь_Лесничеств.КодЛесничества) WHERE Договоры.КодСубъектаРФ=? AND (Договоры.КодЛесничества=? OR ?='*') " &
+                                            "ORDER BY Словарь_Лесничеств.НаименованиеЛесничества, Договоры.НомерДоговора", cnt)
+            command.Parameters.AddWithValue("?", Параметры.codeSub)
+            command.Parameters.AddWithValue("?", Параметры.codeLes)
+            command.Parameters.AddWithValue("?", Параметры.codeLes)
+            tbl.Load(command.ExecuteReader())
+        End Using
+        For Each row As DataRow In tbl.Rows
+            Dim errors As New List(Of String)
+            If Not {"1", "2", "3"}.Contains(row("КодВидПраваПользования").ToString) Then errors.Add("не указан вид права пользования")
+            If row("SqrAll") Is DBNull.Value Then errors.Add("нет общей площади участка (раздел 2)")
+            If row("ПереченьВидовИспользования").ToString = "" Then errors.Add("не указаны виды использования лесов (разделы 3 и 4)")
+            If errors.Count > 0 Then
+                If s = "" Then s = "Форма 6-ОИП не сформирована. Исправьте договоры:"
+                s &= vbCrLf & row("НаименованиеЛесничества") & ", договор № " & row("НомерДоговора") & " от " & CDate(row("ДатаДоговора")).ToShortDateString & ": " & Join(errors.ToArray, ", ")
+            End If
+        Next
+        Return s
+    End Function
+
 End Module

@@ -162,4 +162,20 @@ Module m_Functions
         End With
     End Sub
 
+    ''' <summary>
+    ''' Открывает папку в файловом менеджере: 2 - Выходные_документы (отчёты, в текущей директории).
+    ''' Возвращает "" или текст ошибки.
+    ''' </summary>
+    Public Function m_OpenFolder(ByVal n As Integer) As String
+        Try
+            If n <> 2 Then Return "Неизвестная папка " & n
+            Dim folder As String = IO.Path.Combine(IO.Directory.GetCurrentDirectory(), "Выходные_документы")
+            If Not IO.Directory.Exists(folder) Then Return "Папка " & folder & " ещё не создана: сформируйте отчёт."
+            Process.Start(folder)
+            Return ""
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
 End Module
