@@ -32,6 +32,7 @@ Partial Class frmГлавная
         Me.btn_Договоры = New System.Windows.Forms.Button()
         Me.btn_ДоговорыПрекращенные = New System.Windows.Forms.Button()
         Me.btn_Выход = New System.Windows.Forms.Button()
+        Me.btn_Отчеты = New System.Windows.Forms.Button()
         Me.lbl_Организация = New System.Windows.Forms.Label()
         Me.tbltPanel_Base.SuspendLayout()
         Me.SuspendLayout()
@@ -52,6 +53,7 @@ Partial Class frmГлавная
         Me.tbltPanel_Base.Controls.Add(Me.btn_Договоры, 1, 4)
         Me.tbltPanel_Base.Controls.Add(Me.btn_ДоговорыПрекращенные, 1, 5)
         Me.tbltPanel_Base.Controls.Add(Me.btn_Выход, 1, 9)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Отчеты, 1, 6)
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Организация, 0, 10)
         Me.tbltPanel_Base.SetColumnSpan(Me.lbl_Организация, 2)
         Me.tbltPanel_Base.Dock = System.Windows.Forms.DockStyle.Fill
@@ -145,6 +147,14 @@ Partial Class frmГлавная
         Me.btn_Выход.Text = "Выход"
         Me.btn_Выход.UseVisualStyleBackColor = True
         '
+        'btn_Отчеты
+        '
+        Me.btn_Отчеты.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Отчеты.Name = "btn_Отчеты"
+        Me.btn_Отчеты.TabIndex = 12
+        Me.btn_Отчеты.Text = "Отчёты"
+        Me.btn_Отчеты.UseVisualStyleBackColor = True
+        '
         'lbl_Организация
         '
         Me.lbl_Организация.Dock = System.Windows.Forms.DockStyle.Fill
@@ -182,4 +192,5 @@ Partial Class frmГлавная
     Friend WithEvents btn_ДоговорыПрекращенные As Button
     Friend WithEvents btn_Выход As Button
     Friend WithEvents lbl_Организация As Label
+    Friend WithEvents btn_Отчеты As Button
 End Class
