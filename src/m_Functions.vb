@@ -167,7 +167,11 @@ Module m_Functions
             If n <> 2 Then Return "Неизвестная папка " & n
             Dim folder As String = IO.Path.Combine(IO.Directory.GetCurrentDirectory(), "Выходные_документы")
             If Not IO.Directory.Exists(folder) Then Return "Папка " & folder & " ещё не создана: сформируйте отчёт."
-            Process.Start(folder)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", """" & folder & """")
+            Else
+                Process.Start(folder)
+            End If
             Return ""
         Catch ex As Exception
             Return ex.Message
