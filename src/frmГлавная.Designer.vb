@@ -33,6 +33,8 @@ Partial Class frmГлавная
         Me.btn_ДоговорыПрекращенные = New System.Windows.Forms.Button()
         Me.btn_Выход = New System.Windows.Forms.Button()
         Me.btn_Отчеты = New System.Windows.Forms.Button()
+        Me.btn_Импорт = New System.Windows.Forms.Button()
+        Me.btn_Пересылка = New System.Windows.Forms.Button()
         Me.lbl_Организация = New System.Windows.Forms.Label()
         Me.tbltPanel_Base.SuspendLayout()
         Me.SuspendLayout()
@@ -54,6 +56,8 @@ Partial Class frmГлавная
         Me.tbltPanel_Base.Controls.Add(Me.btn_ДоговорыПрекращенные, 1, 5)
         Me.tbltPanel_Base.Controls.Add(Me.btn_Выход, 1, 9)
         Me.tbltPanel_Base.Controls.Add(Me.btn_Отчеты, 1, 6)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Импорт, 1, 7)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Пересылка, 1, 8)
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Организация, 0, 10)
         Me.tbltPanel_Base.SetColumnSpan(Me.lbl_Организация, 2)
         Me.tbltPanel_Base.Dock = System.Windows.Forms.DockStyle.Fill
@@ -155,6 +159,22 @@ Partial Class frmГлавная
         Me.btn_Отчеты.Text = "Отчёты"
         Me.btn_Отчеты.UseVisualStyleBackColor = True
         '
+        'btn_Импорт
+        '
+        Me.btn_Импорт.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Импорт.Name = "btn_Импорт"
+        Me.btn_Импорт.TabIndex = 13
+        Me.btn_Импорт.Text = "Импорт данных"
+        Me.btn_Импорт.UseVisualStyleBackColor = True
+        '
+        'btn_Пересылка
+        '
+        Me.btn_Пересылка.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Пересылка.Name = "btn_Пересылка"
+        Me.btn_Пересылка.TabIndex = 14
+        Me.btn_Пересылка.Text = "Создать транспортный файл"
+        Me.btn_Пересылка.UseVisualStyleBackColor = True
+        '
         'lbl_Организация
         '
         Me.lbl_Организация.Dock = System.Windows.Forms.DockStyle.Fill
@@ -191,6 +211,8 @@ Partial Class frmГлавная
     Friend WithEvents btn_Договоры As Button
     Friend WithEvents btn_ДоговорыПрекращенные As Button
     Friend WithEvents btn_Выход As Button
+    Friend WithEvents btn_Импорт As Button
+    Friend WithEvents btn_Пересылка As Button
     Friend WithEvents lbl_Организация As Label
     Friend WithEvents btn_Отчеты As Button
 End Class

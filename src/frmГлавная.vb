@@ -134,6 +134,18 @@ Public Class frmГлавная
         Me.Hide()
     End Sub
 
+    Private Sub btn_Импорт_Click(sender As Object, e As EventArgs) Handles btn_Импорт.Click
+        ' frmИмпорт does not show this form again when it closes, so it is a dialog over it.
+        Using frm As New frmИмпорт
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub btn_Пересылка_Click(sender As Object, e As EventArgs) Handles btn_Пересылка.Click
+        ' The names as the form shows them: the contract report overwrites Параметры.nameLes.
+        mdlЭкспорт6ОИП.СоздатьПересФайл(cmbox_Субъект.Text, cmbox_Лесничество.Text, cmbox_ПериодR.Text)
+    End Sub
+
     Private Sub btn_Выход_Click(sender As Object, e As EventArgs) Handles btn_Выход.Click
         Me.Close()
     End Sub
