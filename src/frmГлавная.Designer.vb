@@ -29,7 +29,12 @@ Partial Class frmГлавная
         Me.cmbox_ГодR = New System.Windows.Forms.ComboBox()
         Me.lbl_Период = New System.Windows.Forms.Label()
         Me.cmbox_ПериодR = New System.Windows.Forms.ComboBox()
+        Me.btn_Договоры = New System.Windows.Forms.Button()
+        Me.btn_ДоговорыПрекращенные = New System.Windows.Forms.Button()
         Me.btn_Выход = New System.Windows.Forms.Button()
+        Me.btn_Отчеты = New System.Windows.Forms.Button()
+        Me.btn_Импорт = New System.Windows.Forms.Button()
+        Me.btn_Пересылка = New System.Windows.Forms.Button()
         Me.lbl_Организация = New System.Windows.Forms.Label()
         Me.tbltPanel_Base.SuspendLayout()
         Me.SuspendLayout()
@@ -47,7 +52,12 @@ Partial Class frmГлавная
         Me.tbltPanel_Base.Controls.Add(Me.cmbox_ГодR, 1, 2)
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Период, 0, 3)
         Me.tbltPanel_Base.Controls.Add(Me.cmbox_ПериодR, 1, 3)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Договоры, 1, 4)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_ДоговорыПрекращенные, 1, 5)
         Me.tbltPanel_Base.Controls.Add(Me.btn_Выход, 1, 9)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Отчеты, 1, 6)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Импорт, 1, 7)
+        Me.tbltPanel_Base.Controls.Add(Me.btn_Пересылка, 1, 8)
         Me.tbltPanel_Base.Controls.Add(Me.lbl_Организация, 0, 10)
         Me.tbltPanel_Base.SetColumnSpan(Me.lbl_Организация, 2)
         Me.tbltPanel_Base.Dock = System.Windows.Forms.DockStyle.Fill
@@ -117,6 +127,22 @@ Partial Class frmГлавная
         Me.cmbox_ПериодR.Name = "cmbox_ПериодR"
         Me.cmbox_ПериодR.TabIndex = 4
         '
+        'btn_Договоры
+        '
+        Me.btn_Договоры.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Договоры.Name = "btn_Договоры"
+        Me.btn_Договоры.TabIndex = 5
+        Me.btn_Договоры.Text = "Договоры"
+        Me.btn_Договоры.UseVisualStyleBackColor = True
+        '
+        'btn_ДоговорыПрекращенные
+        '
+        Me.btn_ДоговорыПрекращенные.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_ДоговорыПрекращенные.Name = "btn_ДоговорыПрекращенные"
+        Me.btn_ДоговорыПрекращенные.TabIndex = 6
+        Me.btn_ДоговорыПрекращенные.Text = "Прекращенные договоры"
+        Me.btn_ДоговорыПрекращенные.UseVisualStyleBackColor = True
+        '
         'btn_Выход
         '
         Me.btn_Выход.Dock = System.Windows.Forms.DockStyle.Fill
@@ -124,6 +150,30 @@ Partial Class frmГлавная
         Me.btn_Выход.TabIndex = 20
         Me.btn_Выход.Text = "Выход"
         Me.btn_Выход.UseVisualStyleBackColor = True
+        '
+        'btn_Отчеты
+        '
+        Me.btn_Отчеты.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Отчеты.Name = "btn_Отчеты"
+        Me.btn_Отчеты.TabIndex = 12
+        Me.btn_Отчеты.Text = "Отчёты"
+        Me.btn_Отчеты.UseVisualStyleBackColor = True
+        '
+        'btn_Импорт
+        '
+        Me.btn_Импорт.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Импорт.Name = "btn_Импорт"
+        Me.btn_Импорт.TabIndex = 13
+        Me.btn_Импорт.Text = "Импорт данных"
+        Me.btn_Импорт.UseVisualStyleBackColor = True
+        '
+        'btn_Пересылка
+        '
+        Me.btn_Пересылка.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btn_Пересылка.Name = "btn_Пересылка"
+        Me.btn_Пересылка.TabIndex = 14
+        Me.btn_Пересылка.Text = "Создать транспортный файл"
+        Me.btn_Пересылка.UseVisualStyleBackColor = True
         '
         'lbl_Организация
         '
@@ -158,6 +208,11 @@ Partial Class frmГлавная
     Friend WithEvents cmbox_ГодR As ComboBox
     Friend WithEvents lbl_Период As Label
     Friend WithEvents cmbox_ПериодR As ComboBox
+    Friend WithEvents btn_Договоры As Button
+    Friend WithEvents btn_ДоговорыПрекращенные As Button
     Friend WithEvents btn_Выход As Button
+    Friend WithEvents btn_Импорт As Button
+    Friend WithEvents btn_Пересылка As Button
     Friend WithEvents lbl_Организация As Label
+    Friend WithEvents btn_Отчеты As Button
 End Class
