@@ -5,6 +5,9 @@ Imports System.Data.OleDb
 ''' </summary>
 Module m_Control
 
+    ''' <summary>Таблицы разделов договора, с ключом договора.</summary>
+    Private ReadOnly tablesРазделов As String() = {"ОбъемыМероприятий", "Нарушения", "Прекращение", "ОбъемыЗаготовкиНеДревесины", "ОбъемыЗаготовкиДревесины", "Характеристика", "АренднаяПлата"}
+
     ''' <summary>
     ''' Удаляет строки разделов, договора которых больше нет, и обновляет Договоры.SqrAll по
     ''' характеристике 1100 (общая площадь участка), как форма договора делает при сохранении.
@@ -13,7 +16,7 @@ Module m_Control
         Using cnt As New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
             Try
                 cnt.Open()
-                For Each nameTable As String In {"ОбъемыМероприятий", "Нарушения", "Прекращение", "ОбъемыЗаготовкиНеДревесины", "ОбъемыЗаготовкиДревесины", "Характеристика", "АренднаяПлата"}
+                For Each nameTable As String In tablesРазделов
                     Dim clean As New OleDbCommand(String.Format("DELETE FROM {0} WHERE NOT EXISTS (SELECT * FROM Договоры WHERE Договоры.КодСубъектаРФ={0}.КодСубъектаРФ AND " &
                                                                 "Договоры.КодЛесничества={0}.КодЛесничества AND Договоры.НомерДоговора={0}.НомерДоговора AND Договоры.ДатаДоговора={0}.ДатаДоговора)", nameTable), cnt)
                     clean.ExecuteNonQuery()
@@ -50,7 +53,7 @@ Module m_Control
         Using cnt As New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
             Try
                 cnt.Open()
-                For Each nameTable As String In {"ОбъемыМероприятий", "Нарушения", "Прекращение", "ОбъемыЗаготовкиНеДревесины", "ОбъемыЗаготовкиДревесины", "Характеристика", "АренднаяПлата"}
+                For Each nameTable As String In tablesРазделов
                     Dim empty As New List(Of String)
                     Dim reader As OleDbDataReader = New OleDbCommand("SELECT * FROM " & nameTable & " WHERE 1=0", cnt).ExecuteReader()
                     For i As Integer = 0 To reader.FieldCount - 1
