@@ -141,6 +141,7 @@ Partial Public Class frmВводПравкаДоговора
                 command.Parameters.AddWithValue("?", cmbox_Лесопользователь.SelectedValue.ToString)
                 Using reader = command.ExecuteReader()
                     While reader.Read()
+                        If cdDate <> "" AndAlso reader(0).ToString = cdNum AndAlso CDate(reader(1)) = CDate(cdDate) Then Continue While
                         menu.Items.Add(reader(0).ToString & " от " & CDate(reader(1)).ToShortDateString).Tag = {reader(0).ToString, CDate(reader(1)), reader(2).ToString}
                     End While
                 End Using
@@ -153,6 +154,8 @@ Partial Public Class frmВводПравкаДоговора
         AddHandler menu.ItemClicked, Sub(s As Object, ev As ToolStripItemClickedEventArgs)
                                          txtbox_НомерДоговораСтар.Text = ev.ClickedItem.Tag(0)
                                          datepicker_ДатаДоговораСтар.Value = ev.ClickedItem.Tag(1)
+                                         ' The same date raises no ValueChanged: put back the format that a clear took away, and repaint (Mono's CustomFormat does not).
+                                         datepicker_ДатаДоговораСтар.CustomFormat = "dd/MM/yyyy" : datepicker_ДатаДоговораСтар.Invalidate()
                                          cmbox_ОснованиеПредСтар.SelectedValue = ev.ClickedItem.Tag(2)
                                      End Sub
         menu.Show(btn_AddOldContract, 0, btn_AddOldContract.Height)

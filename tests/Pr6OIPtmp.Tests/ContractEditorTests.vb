@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Pr_6OIP_tmp
 
 ''' <summary>
@@ -20,6 +21,12 @@ Public Class ContractEditorTests
     ''' <summary>The cell of column name in the grid row whose code column holds code.</summary>
     Private Shared Function Cell(grid As DataGridView, code As String, name As String) As DataGridViewCell
         Return grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells(4).Value.ToString() = code).Cells(name)
+    End Function
+
+    ''' <summary>The menu that the form has just shown (Mono's ToolStripManager keeps every tool strip).</summary>
+    Private Shared Function ShownMenu() As ContextMenuStrip
+        Dim strips = CType(GetType(ToolStripManager).GetField("toolstrips", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), List(Of WeakReference))
+        Return strips.Select(Function(w) TryCast(w.Target, ContextMenuStrip)).Last(Function(m) m IsNot Nothing AndAlso m.Visible)
     End Function
 
     ''' <summary>A value of the new contract 15 in a section table, from the row of code (the fifth column).</summary>
@@ -89,6 +96,9 @@ Public Class ContractEditorTests
     <Fact>
     Public Sub ExistingContractIsEditedCheckedAndSaved()
         Using box As New Sandbox()
+            ' The previous contract 5 that 12-А names, of the same leaseholder in the same forestry.
+            box.Query("INSERT INTO Договоры (КодСубъектаРФ, КодЛесничества, НомерДоговора, ДатаДоговора, Id_LP, Местоположение, КодОснованияПредоставленияУчастка) " &
+                      "VALUES ('42', '01', '5', '2009-03-01 00:00:00', '2', 'Анжерское лесничество, квартал 12', '2')")
             Dim list = ContractsList()
             list.dtGrid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("НомерДоговора").Value.ToString() = "12-А").Selected = True
             list.btn_EditContract.PerformClick()
@@ -97,6 +107,14 @@ Public Class ContractEditorTests
             Assert.True(ed.ItemCheckBox01000.Checked And ed.ItemCheckBox03000.Checked And Not ed.ItemCheckBox02000.Checked)
 
             ed.txtbox_НомерГЛР.Text = "42-01-099"
+            ' Unticking clears the previous contract; choosing it again fills it back. 12-А itself is not offered.
+            ed.checkbox_ЗаключенНовСрок.Checked = False
+            ed.checkbox_ЗаключенНовСрок.Checked = True
+            ed.btn_AddOldContract.PerformClick()
+            Dim menu = ShownMenu()
+            Assert.Equal({"5 от 01.03.2009"}, menu.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text).ToArray())
+            ' A click on an item raises the menu's ItemClicked (PerformClick raises only the item's Click).
+            GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, {New ToolStripItemClickedEventArgs(menu.Items(0))})
             ed.tabcntrl_Pages.SelectedIndex = 2
             Assert.False(ed.VolumesGrid.Columns("Сумма").Visible)
             Cell(ed.VolumesGrid, "01430", "ЭксплУстВыбор").Value = "2"
@@ -105,8 +123,8 @@ Public Class ContractEditorTests
             ed.btn_0_СохранитьДанные.PerformClick()
             Assert.Equal({"Ошибок нет", "Договор сохранен. " & vbNewLine & vbNewLine}, box.Messages)
 
-            Dim dg = box.Query("SELECT НомерУчетнойЗаписиГЛР, ДатаГосРегистрации, НомерДоговораСтар, ДатаДоговораСтар FROM Договоры WHERE НомерДоговора='12-А'").Rows(0)
-            Assert.Equal({"42-01-099", New Date(2019, 3, 20), "5", New Date(2009, 3, 1)}, dg.ItemArray)
+            Dim dg = box.Query("SELECT НомерУчетнойЗаписиГЛР, ДатаГосРегистрации, НомерДоговораСтар, ДатаДоговораСтар, КодОснованияПредоставленияУчасткаСтар FROM Договоры WHERE НомерДоговора='12-А'").Rows(0)
+            Assert.Equal({"42-01-099", New Date(2019, 3, 20), "5", New Date(2009, 3, 1), "2"}, dg.ItemArray)
             For Each code In {"01400", "01000"}
                 Dim wood = box.Query("SELECT ЭксплУстВыбор, ЭксплУстВсего FROM ОбъемыЗаготовкиДревесины WHERE НомерДоговора='12-А' AND КодВидИcпользованияЛесов='" & code & "'").Rows(0)
                 Assert.Equal(2.0, wood(0))
