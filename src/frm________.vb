@@ -122,7 +122,7 @@ Public Class frmДоговоры
                     ' number after the table changes.
                     Me.m_СортировкаЛесничествоНомер() 'Чтобы нормально отсортировывать номера договоров
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при удалении договора")
+                    MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при удалении договора") : Exit Sub
                 Finally
                     conDB.Close()
                 End Try
@@ -204,12 +204,12 @@ Public Class frmДоговоры
 
         'Задаём фильтры в зависимости от того,что выбрал человек
         If cmbox_ФильтрЛесво.SelectedItem <> "Все" And cmbox_ФильтрЛесво.SelectedItem <> Nothing Then
-            strFiltr += "НаименованиеЛесничества='" & cmbox_ФильтрЛесво.SelectedItem & "'"
+            strFiltr += "НаименованиеЛесничества='" & cmbox_ФильтрЛесво.SelectedItem.Replace("'", "''") & "'"
         End If
 
         If cmbox_ФильтрЛесполь.Items.Count <> 0 Then
             If cmbox_ФильтрЛесполь.SelectedItem <> "Все" And cmbox_ФильтрЛесполь.SelectedItem <> Nothing Then
-                strFiltr += IIf(strFiltr = "", "", " AND ") + "Лесопользователь='" & cmbox_ФильтрЛесполь.SelectedItem & "'"
+                strFiltr += IIf(strFiltr = "", "", " AND ") + "Лесопользователь='" & cmbox_ФильтрЛесполь.SelectedItem.Replace("'", "''") & "'"
             End If
         End If
 
@@ -238,7 +238,7 @@ Public Class frmДоговоры
         End If
 
         If cmbox_ФильтрНомерДог.SelectedItem <> "Все" Then
-            strFiltr += IIf(strFiltr = "", "", " AND ") + "НомерДоговора='" & cmbox_ФильтрНомерДог.SelectedItem & "'"
+            strFiltr += IIf(strFiltr = "", "", " AND ") + "НомерДоговора='" & cmbox_ФильтрНомерДог.SelectedItem.Replace("'", "''") & "'"
         End If
 
         If cmbox_ФильтрДатаДог.SelectedItem <> "Все" And IsNothing(cmbox_ФильтрДатаДог.SelectedItem) <> True Then

@@ -223,8 +223,8 @@ Partial Public Class frmВводПравкаДоговора
 
     ''' <summary>
     ''' tableArr and namereaderArr are paired by index: each combo name must sit at the same
-    ''' position as its dictionary table. Any exception makes this return False without a message,
-    ''' and the remaining lists are left unfilled.
+    ''' position as its dictionary table. Any exception is shown and makes this return False, and the
+    ''' remaining lists are left unfilled.
     ''' </summary>
     Private Function m_ОбновитьСписки() As Boolean
         Dim tableArr As List(Of String) = New List(Of String) From {"cmbox_ВидПользования", "cmbox_ОснованиеПредоставления", "cmbox_СрокДействия", "cmbox_РазработчОсвоен", "cmbox_ОснованиеПредСтар"}
@@ -306,7 +306,7 @@ Partial Public Class frmВводПравкаДоговора
             Return True
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при заполнении списков формы")
             Return False
 
         End Try

@@ -22,6 +22,7 @@ Partial Public Class frmВводПравкаДоговора
             If nameMode = "Редактирование" Then
                 If Not (_saveStep1 And _saveStep2 And _saveStep3 And _saveStep4) Then
                     Dim mText As String = "Договор не будет сохранен так, как " & vbNewLine & _
+                          IIf(_saveStep1, "", "- не выбраны необходимые значения в верхней части окна (Лесопользователь, скорее всего, не выбран)!" & vbNewLine) & _
                           IIf(_saveStep2, "", "- в разделе 1 не введены обязательные данные (помеченные звездочкой)" & vbNewLine) & _
                           IIf(_saveStep3, "", "- в разделе 2 не заполнены площадь и запас насаждений" & vbNewLine) & _
                           IIf(_saveStep4, "", "- в разделах 3 и 4 не указан ни один Вид использования" & vbNewLine)
@@ -65,15 +66,24 @@ Partial Public Class frmВводПравкаДоговора
                         m_Functions.convertDate(cdDateNew)), cnt)
                     m_ДобавитьПараметры(command, Параметры.codeSub, ForestCode, cdNumNew)
                     Dim cdOperatorNew As String = "" : If Not System.Environment.UserName Is DBNull.Value Then cdOperatorNew = System.Environment.UserName
-                    ' No row has the new key. If the form already holds a key, that row is deleted
-                    ' and a row with the new key is inserted. Only the key, Id_LP, dt and Оператор
-                    ' are written in this branch.
+                    ' No row has the new key. If the form already holds a key, that row and its
+                    ' sections take the new number and date, and the whole contract is then saved
+                    ' under them. Otherwise a row with the new key is inserted: only the key,
+                    ' Id_LP, dt and Оператор are written in this branch.
                     If command.ExecuteScalar = 0 Then
                         If cdNum <> "" And cdDate <> "" Then
-                            command = New OleDbCommand(String.Format("DELETE FROM Договоры  WHERE КодСубъектаРФ = ? AND КодЛесничества = ? AND НомерДоговора = ? AND ДатаДоговора = {0};", _
-                                m_Functions.convertDate(cdDate)), cnt)
-                            m_ДобавитьПараметры(command, Параметры.codeSub, ForestCode, cdNum)
-                            command.ExecuteNonQuery()
+                            For Each nameTable As String In tableName_Tbles.Concat({"Договоры"})
+                                command = New OleDbCommand(String.Format("UPDATE {0} SET НомерДоговора = ?, ДатаДоговора = {1} WHERE КодСубъектаРФ = ? AND КодЛесничества = ? AND НомерДоговора = ? AND ДатаДоговора = {2};", _
+                                    nameTable, m_Functions.convertDate(cdDateNew), m_Functions.convertDate(cdDate)), cnt)
+                                m_ДобавитьПараметры(command, cdNumNew, Параметры.codeSub, ForestCode, cdNum)
+                                If command.ExecuteNonQuery() <> 0 And nameTable = "Договоры" Then
+                                    For Each row As DataRow In tableName_Tbles.SelectMany(Function(t) Параметры.ds.Tables(t).Rows.Cast(Of DataRow))
+                                        row("НомерДоговора") = cdNumNew : row("ДатаДоговора") = cdDateNew
+                                    Next
+                                    Me.cdDate = cdDateNew : Me.cdNum = cdNumNew
+                                    Return m_СохранитьДоговор()
+                                End If
+                            Next
                         End If
                         command = New OleDbCommand(String.Format("INSERT INTO Договоры (КодСубъектаРФ,КодЛесничества,НомерДоговора,ДатаДоговора, Id_LP, dt, Оператор) VALUES(?, ?, ?, {0}, ?, '{1}', ?)", _
                             m_Functions.convertDate(cdDateNew), Now.ToString), cnt)

@@ -145,7 +145,7 @@ Partial Public Class frmВводПравкаДоговора
         ' With no contract date there is no key to look up, so nothing is refreshed.
         If cdDate = "" Then Exit Sub
         ' The four key parts identify the contract; only the first matching local row is used.
-        Dim tableDogovor() As DataRow = Параметры.ds.Tables("Договоры").Select(String.Format("КодСубъектаРФ='{0}' AND КодЛесничества='{1}' AND НомерДоговора='{2}' AND ДатаДоговора={3}", Параметры.codeSub, ForestCode, cdNum, m_Functions.convertDate(cdDate)))
+        Dim tableDogovor() As DataRow = Параметры.ds.Tables("Договоры").Select(String.Format("КодСубъектаРФ='{0}' AND КодЛесничества='{1}' AND НомерДоговора='{2}' AND ДатаДоговора={3}", Параметры.codeSub, ForestCode, cdNum.Replace("'", "''"), m_Functions.convertDate(cdDate)))
         Dim l_index As Integer = -1
         ' A local row exists; it is removed below if the database no longer returns the contract.
         If tableDogovor.Count > 0 Then l_index = Параметры.ds.Tables("Договоры").Rows.IndexOf(tableDogovor(0)) : l_ДоговорУдаление = True
@@ -328,10 +328,10 @@ Partial Public Class frmВводПравкаДоговора
                     End If
                 Next
                 If Параметры.ds.Tables(l_Table).Rows(1).Item("Значение").ToString <> "" Then
-                    ' This is a text comparison against Double.ToString of the sum. For example, 3
-                    ' + 4.5 + 2 = 9.5, so the entry must read exactly as 9.5 prints in the current
-                    ' culture; "9.50" fails.
-                    If Параметры.ds.Tables(l_Table).Rows(1).Item("Значение").ToString <> l_SumVal.ToString Then
+                    ' The entry is read as a number and both are compared as Double.ToString
+                    ' prints them, so "9,50" equals 3 + 4,5 + 2.
+                    Double.TryParse(Параметры.ds.Tables(l_Table).Rows(1).Item("Значение"), l_Int1)
+                    If l_Int1.ToString <> l_SumVal.ToString Then
                         Return "Ошибка в разделе 2:" & vbCrLf & "Сумма площадей показателей по целевому назначению лесов должна быть равна Общей площади лесного участка!"
                     End If
                 End If

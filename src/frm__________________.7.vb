@@ -47,12 +47,12 @@ Partial Public Class frmВводПравкаДоговора
             If nameMode = "Редактирование" Then
                 ' Before the cutoff either the cadastral number or txtbox_НомерГЛР is enough. From
                 ' the cutoff on, only the cadastral number satisfies the rule.
-                If datepicker_ДатаДоговора.Text < "01/01/2016" _
+                If datepicker_ДатаДоговора.Value.Date < New Date(2016, 1, 1) _
                     AndAlso (txtbox_КадастрНомер.Text = "" _
                     And txtbox_НомерГЛР.Text = "") Then
                     Return "Договоры ранее 01.01.2016 обязаны содержать либо кадастровый номер, либо условный"
                 End If
-                If datepicker_ДатаДоговора.Text >= "01/01/2016" AndAlso txtbox_КадастрНомер.Text = "" Then
+                If datepicker_ДатаДоговора.Value.Date >= New Date(2016, 1, 1) AndAlso txtbox_КадастрНомер.Text = "" Then
                     Return "Договоры, заключенные после 01.01.2016, обязаны содержать кадастровый номер"
                 End If
             End If

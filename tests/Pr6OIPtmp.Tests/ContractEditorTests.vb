@@ -119,14 +119,21 @@ Public Class ContractEditorTests
             Assert.False(ed.VolumesGrid.Columns("Сумма").Visible)
             Cell(ed.VolumesGrid, "01430", "ЭксплУстВыбор").Value = "2"
             Assert.Equal(5.2, CDbl(Cell(ed.VolumesGrid, "01000", "ВсегоУстВсего").Value), 5)
+            ' A new number and a date before 2016, where the ГЛР number stands for the cadastral one:
+            ' the data and the sections move with the key.
+            ed.txtbox_НомерДоговора.Text = "12-Б"
+            ed.datepicker_ДатаДоговора.Value = New Date(2010, 3, 15)
+            ed.txtbox_КадастрНомер.Text = ""
             ed.btn_Контроль_Все.PerformClick()
             ed.btn_0_СохранитьДанные.PerformClick()
             Assert.Equal({"Ошибок нет", "Договор сохранен. " & vbNewLine & vbNewLine}, box.Messages)
 
-            Dim dg = box.Query("SELECT НомерУчетнойЗаписиГЛР, ДатаГосРегистрации, НомерДоговораСтар, ДатаДоговораСтар, КодОснованияПредоставленияУчасткаСтар FROM Договоры WHERE НомерДоговора='12-А'").Rows(0)
-            Assert.Equal({"42-01-099", New Date(2019, 3, 20), "5", New Date(2009, 3, 1), "2"}, dg.ItemArray)
+            Dim dg = box.Query("SELECT НомерУчетнойЗаписиГЛР, ДатаГосРегистрации, НомерДоговораСтар, ДатаДоговораСтар, КодОснованияПредоставленияУчасткаСтар, Местоположение FROM Договоры WHERE НомерДоговора='12-Б' AND ДатаДоговора='2010-03-15 00:00:00'").Rows(0)
+            Assert.Equal({"42-01-099", New Date(2019, 3, 20), "5", New Date(2009, 3, 1), "2", "Анжерское лесничество, кварталы 12-14"}, dg.ItemArray)
+            Assert.Empty(box.Query("SELECT НомерДоговора FROM Договоры WHERE НомерДоговора='12-А' UNION ALL SELECT НомерДоговора FROM Характеристика WHERE НомерДоговора='12-А'").Rows)
+            Assert.Equal(13, box.Query("SELECT * FROM Характеристика WHERE НомерДоговора='12-Б' AND ДатаДоговора='2010-03-15 00:00:00'").Rows.Count)
             For Each code In {"01400", "01000"}
-                Dim wood = box.Query("SELECT ЭксплУстВыбор, ЭксплУстВсего FROM ОбъемыЗаготовкиДревесины WHERE НомерДоговора='12-А' AND КодВидИcпользованияЛесов='" & code & "'").Rows(0)
+                Dim wood = box.Query("SELECT ЭксплУстВыбор, ЭксплУстВсего FROM ОбъемыЗаготовкиДревесины WHERE НомерДоговора='12-Б' AND КодВидИcпользованияЛесов='" & code & "'").Rows(0)
                 Assert.Equal(2.0, wood(0))
                 Assert.Equal(5.2, CDbl(wood(1)), 5)
             Next

@@ -22,6 +22,7 @@ Public Class ContractsListTests
     <Fact>
     Public Sub ListShowsTheContractsOfTheChosenForestryAndFiltersThem()
         Using box As New Sandbox()
+            box.Query("UPDATE РеестрЛесопользователей SET Лесопользователь='Лесхоз ""Д''Арк""' WHERE Id_LP='1'")
             Choose("*", Function(m) m.btn_Договоры)
             Dim list = MyProject.Forms.frmДоговоры
             Assert.True(list.Visible)
@@ -29,6 +30,10 @@ Public Class ContractsListTests
             Assert.Equal({"12-А", "3-Б", "7"}, Numbers(list.dtGrid).OrderBy(Function(n) n).ToArray())
 
             list.cmbox_ФильтрПрекращен.SelectedItem = "Да"
+            list.btn_ФильтрИскать.PerformClick()
+            Assert.Equal({"7"}, Numbers(list.dtGrid))
+            list.cmbox_ФильтрПрекращен.SelectedItem = "Все"
+            list.cmbox_ФильтрЛесполь.SelectedItem = "Лесхоз ""Д'Арк"""
             list.btn_ФильтрИскать.PerformClick()
             Assert.Equal({"7"}, Numbers(list.dtGrid))
 
