@@ -50,21 +50,24 @@ Partial Module L_Аналитика
                     End If
                 Next
 
-                ' {0} is the right-of-use code. Wood harvest is one row, code 10, for use kind
+                ' {0} is the right-of-use code. {1} narrows the subject's contracts to the chosen
+                ' forestry when there is one, so each "?" part takes codeSub and then codeLes, as
+                ' in the presence query below. Wood harvest is one row, code 10, for use kind
                 ' '01000', and its non-wood column is 0. Non-wood harvest is grouped by the first
                 ' three characters of the use code read as a number, so '02100' becomes 21. The
                 ' output columns are, in order, row code, count, then six values for sheet columns
                 ' 4 to 9.
+                Dim sLes As String = If(codeLes = "*", "", " and ((Договоры.КодЛесничества)=?)")
                 Dim strSQL_1 = "SELECT L_6_ОИП_Свод.КодСтроки, L_6_ОИП_Свод.КолДоговоров, L_6_ОИП_Свод.[Sum-SqrAll], L_6_ОИП_Свод.[Sum-ПлощадьФакИспольз], L_6_ОИП_Свод.[Sum-ВсегоУстВсего], L_6_ОИП_Свод.[Sum-ВсегоФактВсего], L_6_ОИП_Свод.ВсегоФактВсегоНедрев  FROM (SELECT 10 AS КодСтроки, Count(Договоры.НомерДоговора) AS [КолДоговоров], Sum(Договоры.SqrAll) AS [Sum-SqrAll], Sum(ОбъемыЗаготовкиДревесины.ПлощадьФакИспольз) AS [Sum-ПлощадьФакИспольз], Sum(ОбъемыЗаготовкиДревесины.ВсегоУстВсего) AS [Sum-ВсегоУстВсего], Sum(ОбъемыЗаготовкиДревесины.ВсегоФактВсего) AS [Sum-ВсегоФактВсего], 0 AS ВсегоФактВсегоНедрев, Договоры.КодВидПраваПользования " +
                                         " FROM Договоры INNER JOIN ОбъемыЗаготовкиДревесины ON (Договоры.ДатаДоговора = ОбъемыЗаготовкиДревесины.ДатаДоговора) AND (Договоры.НомерДоговора = ОбъемыЗаготовкиДревесины.НомерДоговора) AND (Договоры.КодЛесничества = ОбъемыЗаготовкиДревесины.КодЛесничества) AND (Договоры.КодСубъектаРФ = ОбъемыЗаготовкиДревесины.КодСубъектаРФ)" +
-                                        " GROUP BY ОбъемыЗаготовкиДревесины.КодВидИcпользованияЛесов, 10, 0, Договоры.КодВидПраваПользования" +
+                                        " WHERE ((Договоры.КодСубъектаРФ)=?){1} GROUP BY ОбъемыЗаготовкиДревесины.КодВидИcпользованияЛесов, 10, 0, Договоры.КодВидПраваПользования" +
                                         " HAVING(((ОбъемыЗаготовкиДревесины.КодВидИcпользованияЛесов) = '01000')) UNION SELECT Val(Left([КодВидИcпользованияЛесов],3)) AS КодСтроки, Count(ОбъемыЗаготовкиНеДревесины.НомерДоговора) AS [Count-НомерДоговора], Sum(ОбъемыЗаготовкиНеДревесины.ПлощадьУстан) AS [Sum-SqrAll], Sum(ОбъемыЗаготовкиНеДревесины.ПлощадьФакИспольз) AS [Sum-ПлощадьФакИспольз], Sum(ОбъемыЗаготовкиНеДревесины.ОбъёмУстанЕжегод) AS [Sum-ОбъёмУстанЕжегод], Sum(ОбъемыЗаготовкиНеДревесины.ФактЗаготовлено) AS [Sum-ФактЗаготовлено], Sum(ОбъемыЗаготовкиНеДревесины.ФактЗаготовленоДревесины) AS [Sum-ФактЗаготовленоДревесины], Договоры.КодВидПраваПользования" +
-                                        " FROM Договоры INNER JOIN ОбъемыЗаготовкиНеДревесины ON (Договоры.ДатаДоговора = ОбъемыЗаготовкиНеДревесины.ДатаДоговора) AND (Договоры.НомерДоговора = ОбъемыЗаготовкиНеДревесины.НомерДоговора) AND (Договоры.КодЛесничества = ОбъемыЗаготовкиНеДревесины.КодЛесничества) AND (Договоры.КодСубъектаРФ = ОбъемыЗаготовкиНеДревесины.КодСубъектаРФ) GROUP BY Val(Left([КодВидИcпользованияЛесов],3)), Договоры.КодВидПраваПользования) as L_6_ОИП_Свод WHERE (((L_6_ОИП_Свод.КодВидПраваПользования)='{0}'));"
+                                        " FROM Договоры INNER JOIN ОбъемыЗаготовкиНеДревесины ON (Договоры.ДатаДоговора = ОбъемыЗаготовкиНеДревесины.ДатаДоговора) AND (Договоры.НомерДоговора = ОбъемыЗаготовкиНеДревесины.НомерДоговора) AND (Договоры.КодЛесничества = ОбъемыЗаготовкиНеДревесины.КодЛесничества) AND (Договоры.КодСубъектаРФ = ОбъемыЗаготовкиНеДревесины.КодСубъектаРФ) WHERE ((Договоры.КодСубъектаРФ)=?){1} GROUP BY Val(Left([КодВидИcпользованияЛесов],3)), Договоры.КодВидПраваПользования) as L_6_ОИП_Свод WHERE (((L_6_ОИП_Свод.КодВидПраваПользования)='{0}'));"
                 Dim strSQL_2 = "SELECT Sum(ОбъемыЗаготовкиНеДревесины.ФактЗаготовленоДревесины) AS [Sum-ФактЗаготовленоДревесины]" +
-                                        "  FROM Договоры INNER JOIN ОбъемыЗаготовкиНеДревесины ON (Договоры.ДатаДоговора = ОбъемыЗаготовкиНеДревесины.ДатаДоговора) AND (Договоры.НомерДоговора = ОбъемыЗаготовкиНеДревесины.НомерДоговора) AND (Договоры.КодЛесничества = ОбъемыЗаготовкиНеДревесины.КодЛесничества) AND (Договоры.КодСубъектаРФ = ОбъемыЗаготовкиНеДревесины.КодСубъектаРФ) WHERE (((Договоры.КодВидПраваПользования)='{0}'));"
+                                        "  FROM Договоры INNER JOIN ОбъемыЗаготовкиНеДревесины ON (Договоры.ДатаДоговора = ОбъемыЗаготовкиНеДревесины.ДатаДоговора) AND (Договоры.НомерДоговора = ОбъемыЗаготовкиНеДревесины.НомерДоговора) AND (Договоры.КодЛесничества = ОбъемыЗаготовкиНеДревесины.КодЛесничества) AND (Договоры.КодСубъектаРФ = ОбъемыЗаготовкиНеДревесины.КодСубъектаРФ) WHERE (((Договоры.КодВидПраваПользования)='{0}') and ((Договоры.КодСубъектаРФ)=?){1});"
                 Dim strSQL_3 = "SELECT Count(Договоры.НомерДоговора) AS [Count-НомерДоговора], Sum(Договоры.SqrAll) AS [Sum-SqrAll]" +
                                         "  FROM Договоры" +
-                                        "  WHERE (((Договоры.КодВидПраваПользования)='{0}'));"
+                                        "  WHERE (((Договоры.КодВидПраваПользования)='{0}') and ((Договоры.КодСубъектаРФ)=?){1});"
 
                 connection.Open()
 
@@ -167,8 +170,12 @@ Partial Module L_Аналитика
                             End If
                             ' j + 1 is the right-of-use code. Reordering DBSheets or NStart
                             ' changes which code fills which sheet.
-                            strSQL = String.Format(strSQL_1, j + 1)
+                            strSQL = String.Format(strSQL_1, j + 1, sLes)
                             myCommand = New System.Data.OleDb.OleDbCommand(strSQL, connection)
+                            For n = 1 To 2 ' once for each part of the union
+                                myCommand.Parameters.AddWithValue("@codeSub", If(codeSub, ""))
+                                If codeLes <> "*" Then myCommand.Parameters.AddWithValue("@codeLes", If(codeLes, ""))
+                            Next
                             myReader = myCommand.ExecuteReader()
                             While myReader.Read = True
                                 ' Rows NStart to NStart+43 are scanned. A template row is filled
@@ -189,8 +196,10 @@ Partial Module L_Аналитика
                             myReader.Close()
                             ' Columns 4, 5 and 9 of row NStart+43 are written after the matching
                             ' loop, so these totals replace anything the loop put there.
-                            strSQL = String.Format(strSQL_2, j + 1)
+                            strSQL = String.Format(strSQL_2, j + 1, sLes)
                             myCommand = New System.Data.OleDb.OleDbCommand(strSQL, connection)
+                            myCommand.Parameters.AddWithValue("@codeSub", If(codeSub, ""))
+                            If codeLes <> "*" Then myCommand.Parameters.AddWithValue("@codeLes", If(codeLes, ""))
                             myReader = myCommand.ExecuteReader()
                             While myReader.Read = True
                                 myWS.cells(NStart(j) + 43, 9).value = myReader(0)
@@ -199,8 +208,10 @@ Partial Module L_Аналитика
 
                             ' The count and area come from Договоры alone, without a join.
                             ' Contracts that have no harvest records are therefore counted here.
-                            strSQL = String.Format(strSQL_3, j + 1)
+                            strSQL = String.Format(strSQL_3, j + 1, sLes)
                             myCommand = New System.Data.OleDb.OleDbCommand(strSQL, connection)
+                            myCommand.Parameters.AddWithValue("@codeSub", If(codeSub, ""))
+                            If codeLes <> "*" Then myCommand.Parameters.AddWithValue("@codeLes", If(codeLes, ""))
                             myReader = myCommand.ExecuteReader()
                             While myReader.Read = True
                                 myWS.cells(NStart(j) + 43, 4).value = myReader(0)

@@ -123,6 +123,9 @@ Public Class AnalyticsTests
     Public Sub SixOipSummaryFillsTheRowsOfTheTemplateCodes()
         Using box As New Sandbox()
             Choose()
+            ' a lease of another subject, with its felling, counts in neither report
+            box.Query("INSERT INTO Договоры (КодСубъектаРФ, КодЛесничества, НомерДоговора, ДатаДоговора, КодВидПраваПользования, SqrAll) VALUES ('54', '01', '1', '2020-01-01 00:00:00', '1', 40)")
+            box.Query("INSERT INTO ОбъемыЗаготовкиДревесины (КодСубъектаРФ, КодЛесничества, НомерДоговора, ДатаДоговора, КодВидИcпользованияЛесов, ПлощадьФакИспольз, ВсегоУстВсего, ВсегоФактВсего) VALUES ('54', '01', '1', '2020-01-01 00:00:00', '01000', 7, 2, 1)")
             L_Аналитика.L_6_ОИП_Свод()
             Using wb = Output(box, "Кемеровская область_Форма 6-ОИП_Свод_01.01.2022.xlsx")
                 Dim lease = wb.Worksheet("Аренда")
@@ -133,6 +136,14 @@ Public Class AnalyticsTests
                 Assert.Equal(4.0, lease.Cell(18, 8).GetDouble())
                 Assert.Equal(150.5, lease.Cell(56, 5).GetDouble())
                 Assert.Equal(0.3, wb.Worksheet("ПБП").Cell(48, 9).GetDouble())
+                Assert.Equal(2.5, wb.Worksheet("БП").Cell(36, 5).GetDouble())
+            End Using
+            ' Кемеровское alone: the free use 3-Б, no lease
+            Pr_6OIP_tmp.My.MyProject.Forms.frmГлавная.cmbox_Лесничество.SelectedValue = "13"
+            L_Аналитика.L_6_ОИП_Свод()
+            Using wb = Output(box, "Форма 6-ОИП_Свод_01.01.2022_42_13.xlsx")
+                Assert.Equal(0.0, wb.Worksheet("Аренда").Cell(56, 4).GetDouble())
+                Assert.True(wb.Worksheet("Аренда").Cell(13, 4).IsEmpty())
                 Assert.Equal(2.5, wb.Worksheet("БП").Cell(36, 5).GetDouble())
             End Using
         End Using
