@@ -7,7 +7,7 @@ Public Class L_Отчеты
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Try
             ' The busy cursor and the progress form are set before the calculation and cleared
-            ' after it. Both the clearing steps sit inside the Try, after the calls.
+            ' after it, or in the Catch, which also shows the error.
             Me.Cursor = Cursors.AppStarting
             L_Выполнение_ПБ.Show()
             ' The four radio buttons share one parent panel, so only one can be checked.
@@ -24,6 +24,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -43,6 +46,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -62,6 +68,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -81,6 +90,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -100,6 +112,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -125,6 +140,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -144,6 +162,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -163,6 +184,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
@@ -200,6 +224,9 @@ Public Class L_Отчеты
             L_Выполнение_ПБ.Close()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            L_Выполнение_ПБ.Close()
+            Me.Cursor = Cursors.Arrow
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
 
