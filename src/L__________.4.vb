@@ -15,9 +15,10 @@ Partial Module L_Аналитика
 
         End If
 
+        Dim myExcel As Object = Nothing
         Try
 
-            Dim myExcel = CreateObject("Excel.Application")
+            myExcel = CreateObject("Excel.Application")
 
             myWB = myExcel.Workbooks.Open(filename:=strInput)
 
@@ -38,7 +39,8 @@ Partial Module L_Аналитика
             myExcel = Nothing
         Catch ex As Exception
             MsgBox(ex.Message)
-            Call KillKillEXCEL()
+            ' Only this instance is quit: the caller's Excel still holds its report.
+            If myExcel IsNot Nothing Then myExcel.Quit
         End Try
 
 
