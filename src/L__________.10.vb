@@ -13,6 +13,7 @@ Partial Module L_Аналитика
         ' placeholder. Using disposes the connection on every way out, including the early Exit
         ' Sub when a template is missing.
         Using Conn As New OleDb.OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
+            Dim myXL As Object = Nothing
             Try
                 ' Row 12 is the first data row on every sheet. The rows above it come from the
                 ' template, except cells B2 to B4, which are filled for each sheet.
@@ -24,7 +25,6 @@ Partial Module L_Аналитика
                 ' Templates and output folders are found from the process working directory, which
                 ' need not be the folder that holds the executable.
                 Dim sCurPath As String = IO.Directory.GetCurrentDirectory
-                Dim myXL As Object
 
                 Dim cPer As String = ""
                 Dim cSx As String = ""
@@ -413,6 +413,7 @@ Partial Module L_Аналитика
                 ' here. Number 55 is reported as the output file being open.
                 If Err.Number = 55 Then
                     MsgBox("Файл с именем 6-ОИП_Договоры_3_Заготовка древесины.xlsx открыт. Закройте файл и повторите операцию.")
+                    If myXL IsNot Nothing Then myXL.quit()
                 Else
                     MsgBox(Err.Number & ": " & ex.Message)
                     ' KillKillEXCEL is called only on this branch, not for error 55.

@@ -5,13 +5,13 @@ Partial Module L_Аналитика
     Public Sub L_Нарушения_СВОД(Num As String)
         Dim selectString As String = ""
         Using conn = New OleDbConnection(String.Format(strConnBD, strBD))
+            Dim objXL = Nothing
             Try
                 Dim i As Integer = 9, iLess As Integer = 1, iStr As Integer = 0
                 Dim expfile As String = System.IO.Directory.GetCurrentDirectory
 
                 Dim Period As String = ""
                 Dim God As String = ""
-                Dim objXL
 
                 L_СозданиеПапки_ПодПапки()
 
@@ -67,8 +67,8 @@ Partial Module L_Аналитика
                     End While
                     myReader3.Close()
 
-                    ' A single Excel instance serves every template. It is quit only after all
-                    ' files are saved.
+                    ' A single Excel instance serves every template. It is quit after all files
+                    ' are saved, or in the Catch on error 55.
                     objXL = CreateObject("Excel.Application")
                     For I_lstDoc = 0 To lstDoc.Count - 1
                         fileExcel1 = expfile & "\Шаблоны\" & lstDoc.Item(I_lstDoc) & ".xlsx"
@@ -276,6 +276,7 @@ Partial Module L_Аналитика
                 ' text and also calls KillKillEXCEL.
                 If Err.Number = 55 Then
                     MsgBox("Файл с именем 6-ОИП_Договоры_7_Нарушения.xlsx открыт. Закройте файл и повторите операцию.")
+                    If objXL IsNot Nothing Then objXL.quit
                 Else
                     MsgBox(Err.Number & ": " & ex.Message)
                     KillKillEXCEL()

@@ -17,6 +17,7 @@ Partial Module L_Аналитика
     Public Sub L_Отчеты_ЗаготовкаНедревесных_СВОД(Num As Integer)
         Dim sSQL As String = ""
         Using adoCn As New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
+            Dim oExcel As Object = Nothing
             Try
                 Dim rIndex As Integer = 11
                 Dim Row As Integer = 1
@@ -24,7 +25,6 @@ Partial Module L_Аналитика
                 ' Templates and outputs are resolved relative to the process working directory,
                 ' not the executable's folder.
                 Dim ПутьТекКаталога As String = System.IO.Directory.GetCurrentDirectory()
-                Dim oExcel As Object
                 Dim s1 As String = ""
                 Dim s2 As String = ""
                 Dim FileDialog As String
@@ -108,7 +108,8 @@ Partial Module L_Аналитика
 
 
                     ' A single late-bound Excel instance serves every file and is quit after the
-                    ' loop. On an error other than 55, KillKillEXCEL is called instead.
+                    ' loop, or in the Catch on error 55. On any other error, KillKillEXCEL is
+                    ' called instead.
                     oExcel = CreateObject("Excel.Application")
                     For i = 0 To MassFiles.Count - 1
                         FileDialog = ПутьТекКаталога & "\Шаблоны\" & MassFiles(i) & ".xlsx"
@@ -219,10 +220,11 @@ Partial Module L_Аналитика
                     MsgBox("Нет данных!!!")
                 End If
             Catch ex As Exception
-                ' Visual Basic runtime error 55 means "file already open". In this branch only the
-                ' message is shown and Excel is not killed.
+                ' Visual Basic runtime error 55 means "file already open". In this branch the
+                ' message is shown and this run's Excel is quit, not killed.
                 If Err.Number = 55 Then
                     MsgBox("Файл с именем " & "6-ОИП_Договоры_4_Объемы использования.xlsx " + "открыт. Закройте файл и повторите операцию.")
+                    If oExcel IsNot Nothing Then oExcel.quit()
                 Else
                     MsgBox(Err.Number & ": " & ex.Message)
                     L_program.KillKillEXCEL()

@@ -6,12 +6,12 @@ Partial Module L_Аналитика
     Public Sub L_ПрекращениеПраваПользования_СВОД(ByVal Num As String)
         Dim StrSQLe As String = ""
         Using cn As New OleDbConnection(String.Format(strConnBD, strBD))
+            Dim appXL As Object = Nothing
             Try
                 Dim stolb As Integer = 10 'нумерация строк
                 Dim i As Integer = 1
                 Dim iRazd As Integer = 0
                 Dim DirCurrent As String = System.IO.Directory.GetCurrentDirectory 'получение текущей дериктории
-                Dim appXL As Object
                 Dim WriteDateStart As String = "", WriteDateEnd As String = "" 'объявление переменных
                 Dim FillFileName As String
                 Dim SaveFileName As String
@@ -193,10 +193,12 @@ Partial Module L_Аналитика
                     MsgBox("Нет данных!!!")
                 End If
             Catch exp As Exception
-                ' Error 55 is reported as the output file being open elsewhere. Any other error
-                ' goes to KillKillEXCEL, because appXL.quit is never reached on this path.
+                ' Error 55 is reported as the output file being open elsewhere, and this run's
+                ' Excel is quit. Any other error goes to KillKillEXCEL, because appXL.quit is
+                ' never reached on this path.
                 If Err.Number = 55 Then 'проверка на открытость файла             
                     MsgBox("Файл с именем 6-ОИП_Договоры_8_Прекращение.xlsx открыт. Закройте файл и повторите операцию.") 'сообщение
+                    If appXL IsNot Nothing Then appXL.quit() ' закрытие Excel'я
                 Else
                     MsgBox(Err.Number & ": " & exp.Message) 'сообщение с номером ошибки и её текстом
                     KillKillEXCEL() 'убить все процессы Excel'я

@@ -11,6 +11,9 @@ Partial Module L_Аналитика
         ' String.Format. The Using block disposes the connection even where the explicit Close is
         ' not reached.
         Using cn As New OleDb.OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
+            ' Excel is held as a late-bound Object, so calls on it and on its sheets are
+            ' resolved at run time and need Option Strict Off.
+            Dim stCatIn As Object = Nothing
             Try
                 ' Data starts at row 13 on every sheet. The total, grid and signature rows are all
                 ' computed from this value.
@@ -21,9 +24,6 @@ Partial Module L_Аналитика
                 Dim stCat As String
                 stCat = System.IO.Directory.GetCurrentDirectory
 
-                ' Excel is held as a late-bound Object, so calls on it and on its sheets are
-                ' resolved at run time and need Option Strict Off.
-                Dim stCatIn As Object
                 Dim stNasPunkt2015 = ""
                 Dim stNasPunkt2015Head = ""
 
@@ -521,10 +521,12 @@ Partial Module L_Аналитика
                     MsgBox("Нет данных!!!")
                 End If
             Catch ex As Exception
-                ' Error 55 gets the "file is open" message and skips KillKillEXCEL. Any other
-                ' error shows its number and text and then calls KillKillEXCEL.
+                ' Error 55 gets the "file is open" message and quits this run's Excel instead of
+                ' KillKillEXCEL. Any other error shows its number and text and then calls
+                ' KillKillEXCEL.
                 If Err.Number = 55 Then
                     MsgBox("Файл с именем 6-ОИП_Договоры_6_Объемы работ.xlsx открыт. Закройте файл и повторите операцию.")
+                    If stCatIn IsNot Nothing Then stCatIn.Quit
                 Else
                     MsgBox(Err.Number & ": " & ex.Message)
                     KillKillEXCEL()
