@@ -215,8 +215,8 @@ Partial Module L_Аналитика
                 Dim sGroup As String = "GROUP BY Словарь_Лесничеств.НаименованиеЛесничества  ORDER BY Словарь_Лесничеств.НаименованиеЛесничества;"
 
                 Dim sFARSel As List(Of String) = New List(Of String) From {sFilAr1, sFilAr2, sFilAr3, sFilAr4, sFilAr5, sFilAr6, sFilAr7}
-                ' Column count of each sheet's result, used as the right edge for formatting and
-                ' the grid. It is 83 for the first query and 81 for the rest.
+                ' Column count of each sheet's result, used as the right edge for formatting, the
+                ' grid and the bold totals row. It is 83 for the first query and 81 for the rest.
                 Dim row1 As List(Of Integer) = New List(Of Integer) From {83, 81, 81, 81, 81, 81, 81}
                 Dim myCommand As OleDb.OleDbCommand
                 Dim myReader As OleDb.OleDbDataReader
@@ -367,7 +367,7 @@ Partial Module L_Аналитика
                                     Сетка(Параметры.myWS, 12, 1, sRow + sPhoto, row1(s))
                                 Else
                                 End If
-                                СтрокаЖирно(Параметры.myWS, sRow + sPhoto, 1, 83)
+                                СтрокаЖирно(Параметры.myWS, sRow + sPhoto, 1, row1(s))
                                 ' The signature is placed two rows below the totals row, at column
                                 ' 76.
                                 L_Подпись(Параметры.myWS, sRow + sPhoto + 2, 76)
