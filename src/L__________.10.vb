@@ -13,6 +13,7 @@ Partial Module L_Аналитика
         ' placeholder. Using disposes the connection on every way out, including the early Exit
         ' Sub when a template is missing.
         Using Conn As New OleDb.OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
+            Dim myXL As Object = Nothing
             Try
                 ' Row 12 is the first data row on every sheet. The rows above it come from the
                 ' template, except cells B2 to B4, which are filled for each sheet.
@@ -24,7 +25,6 @@ Partial Module L_Аналитика
                 ' Templates and output folders are found from the process working directory, which
                 ' need not be the folder that holds the executable.
                 Dim sCurPath As String = IO.Directory.GetCurrentDirectory
-                Dim myXL As Object
 
                 Dim cPer As String = ""
                 Dim cSx As String = ""
@@ -215,8 +215,8 @@ Partial Module L_Аналитика
                 Dim sGroup As String = "GROUP BY Словарь_Лесничеств.НаименованиеЛесничества  ORDER BY Словарь_Лесничеств.НаименованиеЛесничества;"
 
                 Dim sFARSel As List(Of String) = New List(Of String) From {sFilAr1, sFilAr2, sFilAr3, sFilAr4, sFilAr5, sFilAr6, sFilAr7}
-                ' Column count of each sheet's result, used as the right edge for formatting and
-                ' the grid. It is 83 for the first query and 81 for the rest.
+                ' Column count of each sheet's result, used as the right edge for formatting, the
+                ' grid and the bold totals row. It is 83 for the first query and 81 for the rest.
                 Dim row1 As List(Of Integer) = New List(Of Integer) From {83, 81, 81, 81, 81, 81, 81}
                 Dim myCommand As OleDb.OleDbCommand
                 Dim myReader As OleDb.OleDbDataReader
@@ -367,7 +367,7 @@ Partial Module L_Аналитика
                                     Сетка(Параметры.myWS, 12, 1, sRow + sPhoto, row1(s))
                                 Else
                                 End If
-                                СтрокаЖирно(Параметры.myWS, sRow + sPhoto, 1, 83)
+                                СтрокаЖирно(Параметры.myWS, sRow + sPhoto, 1, row1(s))
                                 ' The signature is placed two rows below the totals row, at column
                                 ' 76.
                                 L_Подпись(Параметры.myWS, sRow + sPhoto + 2, 76)
@@ -413,6 +413,7 @@ Partial Module L_Аналитика
                 ' here. Number 55 is reported as the output file being open.
                 If Err.Number = 55 Then
                     MsgBox("Файл с именем 6-ОИП_Договоры_3_Заготовка древесины.xlsx открыт. Закройте файл и повторите операцию.")
+                    If myXL IsNot Nothing Then myXL.quit()
                 Else
                     MsgBox(Err.Number & ": " & ex.Message)
                     ' KillKillEXCEL is called only on this branch, not for error 55.
