@@ -12,8 +12,6 @@ Partial Module L_Аналитика
                 Dim codeSub As String = Параметры.codeSub
                 Dim codeLes As String = Параметры.codeLes
                 Dim strSQL As String = ""
-                Dim N_o As Integer = 13
-                Dim S_o As Integer = 4
                 Dim cntDatas As Integer = 0
                 Dim i As Integer
                 Dim j As Integer
@@ -55,7 +53,7 @@ Partial Module L_Аналитика
                 ' in the presence query below. Wood harvest is one row, code 10, for use kind
                 ' '01000', and its non-wood column is 0. Non-wood harvest is grouped by the first
                 ' three characters of the use code read as a number, so '02100' becomes 21. The
-                ' output columns are, in order, row code, count, then six values for sheet columns
+                ' output columns are, in order, row code, then six values (the count first) for sheet columns
                 ' 4 to 9.
                 Dim sLes As String = If(codeLes = "*", "", " and ((Договоры.КодЛесничества)=?)")
                 Dim strSQL_1 = "SELECT L_6_ОИП_Свод.КодСтроки, L_6_ОИП_Свод.КолДоговоров, L_6_ОИП_Свод.[Sum-SqrAll], L_6_ОИП_Свод.[Sum-ПлощадьФакИспольз], L_6_ОИП_Свод.[Sum-ВсегоУстВсего], L_6_ОИП_Свод.[Sum-ВсегоФактВсего], L_6_ОИП_Свод.ВсегоФактВсегоНедрев  FROM (SELECT 10 AS КодСтроки, Count(Договоры.НомерДоговора) AS [КолДоговоров], Sum(Договоры.SqrAll) AS [Sum-SqrAll], Sum(ОбъемыЗаготовкиДревесины.ПлощадьФакИспольз) AS [Sum-ПлощадьФакИспольз], Sum(ОбъемыЗаготовкиДревесины.ВсегоУстВсего) AS [Sum-ВсегоУстВсего], Sum(ОбъемыЗаготовкиДревесины.ВсегоФактВсего) AS [Sum-ВсегоФактВсего], 0 AS ВсегоФактВсегоНедрев, Договоры.КодВидПраваПользования " +
@@ -149,14 +147,11 @@ Partial Module L_Аналитика
                 If cntDatas <> 0 Then
 
                     'открываем файл книги Excel
-                    Dim ObjDir As String = (Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now))
                     excel_current = CreateObject("Excel.Application")
                     For i = 0 To fileTemplates.Count - 1
                         file = path & "\Шаблоны\" & fileTemplates(i) & ".xlsx"
                         myWB = excel_current.Workbooks.Open(filename:=file)
                         For j = 0 To DBSheets.Count - 1
-                            N_o = 13
-                            S_o = 4
                             ' Sheets are found by name, so the template must contain sheets named
                             ' exactly as in DBSheets.
                             myWS = excel_current.ActiveWorkbook.Sheets(DBSheets(j))

@@ -16,10 +16,8 @@ Partial Module L_Аналитика
                 ' nowIspo + nowKolVo is the last filled row. For example, 5 detail rows fill rows
                 ' 12 to 16, and 11 + 5 = 16.
                 Dim nowIspo As Integer = 11
-                Dim startZapros0000 As Integer = 4
                 Dim nowKolVo As Integer = 0
 
-                Dim myYear, myPeriod As String
                 Dim strYear As String = ""
                 Dim myName As String = ""
                 Dim myPravoPolz As String = ""
@@ -43,7 +41,6 @@ Partial Module L_Аналитика
 
                 Dim ListFile As New List(Of String) From {"Шаблон для сравнения с ГЛР"}
                 Dim ListPolysheet As New List(Of String) From {"для сравнения с 9-ГЛР"}
-                Dim ListStartIsp As New List(Of Integer) From {8}
 
                 For k As Integer = 0 To ListFile.Count - 1
                     TekFile = myDir & "\Шаблоны\" & ListFile(k) & ".xlsx"
@@ -139,7 +136,6 @@ Partial Module L_Аналитика
                 ' With no detail rows, nothing is written and the existing output file has already
                 ' been deleted.
                 If nowKolVo <> 0 Then
-                    myYear = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                     'Создание объекта ексель - файл ексель будет создаваться в оперативной памяти
                     Dim myExc As Object
@@ -160,7 +156,6 @@ Partial Module L_Аналитика
                             ' it.
                             nowIspo = 11 'Если было 12
 
-                            startZapros0000 = 1
                             Параметры.myWS = myExc.ActiveWorkbook.Sheets(ListPolysheet(p))
                             Параметры.myWS.select()
 

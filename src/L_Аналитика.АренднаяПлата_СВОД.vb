@@ -59,7 +59,6 @@ Partial Module L_Аналитика
                 Loop
                 drBud4.Close()
                 If lenChapterDrBud4 <> 0 Then 'проверяем попали ли данные в запрос
-                    Dim str2File As String = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
                     str1 = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование " & _
                     " FROM " & _
                     "(с_Вход INNER JOIN Словарь_СубъектовРФ ON " & _

@@ -9,17 +9,16 @@ Partial Module L_Аналитика
     Public Sub L_Договор()
         ' This routine reads the contract selected in frmДоговоры.dtGrid and fills the template
         ' sheets from the queries below. It then saves the result as Отчёт_по_договору.xlsx in
-        ' today's output folder. Every query filters on the same four key fields.
+        ' today's output folder. Every query on the contract's own data filters on the same four key fields.
         Dim strSQL As String
-        Dim strCodeLes, strNumDog, strIdLP, strDateDogr As String
+        Dim strCodeLes, strNumDog, strDateDogr As String
 
         Using cn As OleDbConnection = New OleDbConnection(String.Format(strConnBD, strBD))
             Try
 
-                Dim nR As Integer = frmДоговоры.dtGrid.RowCount
 
                 ' An empty grid exits here, before SelectedRows(0) is read below.
-                If nR.ToString = 0 Then
+                If frmДоговоры.dtGrid.RowCount = 0 Then
                     MsgBox("Нет договоров!!!")
                     Exit Sub
                 End If
@@ -30,7 +29,6 @@ Partial Module L_Аналитика
                 ' dropped before it is matched against ДатаДоговора.
                 strDateDogr = CDate(frmДоговоры.dtGrid.SelectedRows(0).Cells("ДатаДоговора").Value.ToString)
                 Dim dateDogr As Date = DateValue(strDateDogr)
-                strIdLP = frmДоговоры.dtGrid.SelectedRows(0).Cells("Id_LP").Value.ToString
 
                 'параметры отбора по договору: субъект, лесничество, номер и дата договора
                 Dim addDogParams As Action(Of OleDbCommand) = Sub(c As OleDbCommand)
@@ -38,7 +36,7 @@ Partial Module L_Аналитика
                                                                   ' name. These four must stay in this order (subject,
                                                                   ' forestry, number, date) because every WHERE clause
                                                                   ' below lists its conditions in that same order.
-                                                                  c.Parameters.AddWithValue("?", CStr(codeSub))
+                                                                  c.Parameters.AddWithValue("?", codeSub)
                                                                   c.Parameters.AddWithValue("?", strCodeLes)
                                                                   c.Parameters.AddWithValue("?", strNumDog)
                                                                   ' The date is typed explicitly so Access compares it
@@ -47,13 +45,10 @@ Partial Module L_Аналитика
                                                               End Sub
 
                 strSQL = ""
-                ' From here on nUstColumn is passed as the row argument of cells(row, col) and
-                ' nUstRow as the column argument. Every sheet block below uses this reversed
-                ' pairing, so keep it when changing the layout numbers.
-                Dim nUstColumn As Integer = 14
-                Dim nUstRow As Integer = 3
+                ' nFirstRow and nFirstCol are the first data cell of the current sheet; each sheet block below sets them.
+                Dim nFirstRow As Integer = 14
+                Dim nFirstCol As Integer = 3
                 Dim n_t As Integer
-                Dim j_t As Integer = 0
                 ' Templates and output are located relative to the process's current directory.
                 Dim pathFiles = System.IO.Directory.GetCurrentDirectory
                 Dim strPeriod As String = ""
@@ -158,8 +153,8 @@ Partial Module L_Аналитика
 
                         For i_t As Integer = 0 To listSheet.Count - 1
                             If i_t = 0 Then
-                                nUstColumn = 14
-                                nUstRow = 3
+                                nFirstRow = 14
+                                nFirstCol = 3
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -218,8 +213,8 @@ Partial Module L_Аналитика
                                 sdr1.Close()
                             ElseIf i_t = 1 Then
                                 '---------------------------------------------------------
-                                nUstColumn = 6
-                                nUstRow = 4
+                                nFirstRow = 6
+                                nFirstCol = 4
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -233,9 +228,8 @@ Partial Module L_Аналитика
                                 cmd = New OleDbCommand(strSQL, cn)
                                 addDogParams(cmd)
                                 Dim sdr1 As OleDbDataReader = cmd.ExecuteReader
-                                myWS.cells(nUstColumn, nUstRow).select()
+                                myWS.cells(nFirstRow, nFirstCol).select()
                                 'получаем первую строки подстановки
-                                j_t = 0
                                 While sdr1.Read()
                                     For i1 As Integer = 0 To 24
                                         ' A record is placed by matching its КодСтроки against the
@@ -244,9 +238,9 @@ Partial Module L_Аналитика
                                         ' column C, values in column D. A record whose code is not
                                         ' found in that range is dropped. A null value leaves the
                                         ' template cell as it was.
-                                        If myWS.cells(nUstColumn + i1, nUstRow - 1).value = sdr1(0) Then
+                                        If myWS.cells(nFirstRow + i1, nFirstCol - 1).value = sdr1(0) Then
                                             If sdr1(1) IsNot DBNull.Value Then
-                                                myWS.cells(nUstColumn + i1, nUstRow).value = sdr1(1)
+                                                myWS.cells(nFirstRow + i1, nFirstCol).value = sdr1(1)
                                             End If
                                             Exit For
                                         End If
@@ -258,8 +252,8 @@ Partial Module L_Аналитика
                             ElseIf i_t = 2 Then
                                 '---------------------------------------------------------
                                 'Объемы работ по заготовке древесины
-                                nUstColumn = 8
-                                nUstRow = 3
+                                nFirstRow = 8
+                                nFirstCol = 3
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -278,18 +272,17 @@ Partial Module L_Аналитика
                                 cmd = New OleDbCommand(strSQL, cn)
                                 addDogParams(cmd)
                                 Dim sdr1 As OleDbDataReader = cmd.ExecuteReader
-                                myWS.cells(nUstColumn, nUstRow).select()
+                                myWS.cells(nFirstRow, nFirstCol).select()
                                 'получаем первую строки подстановки
-                                j_t = 0
                                 While sdr1.Read()
                                     For i1 As Integer = 0 To 27
                                         ' Rows 8 to 35 are searched, with codes in column B. The
                                         ' 20 value fields after the code go to columns C through V
                                         ' in the order they are selected.
-                                        If myWS.cells(nUstColumn + i1, nUstRow - 1).value = sdr1(0) Then
+                                        If myWS.cells(nFirstRow + i1, nFirstCol - 1).value = sdr1(0) Then
                                             For j1 As Integer = 0 To 19
                                                 If sdr1(j1 + 1) IsNot DBNull.Value Then
-                                                    myWS.cells(nUstColumn + i1, nUstRow + j1).value = sdr1(j1 + 1)
+                                                    myWS.cells(nFirstRow + i1, nFirstCol + j1).value = sdr1(j1 + 1)
                                                 End If
                                             Next
                                             Exit For
@@ -301,8 +294,8 @@ Partial Module L_Аналитика
 
                             ElseIf i_t = 3 Then
                                 '---------------------------------------------------------
-                                nUstColumn = 6
-                                nUstRow = 4
+                                nFirstRow = 6
+                                nFirstCol = 4
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -317,17 +310,16 @@ Partial Module L_Аналитика
                                 cmd = New OleDbCommand(strSQL, cn)
                                 addDogParams(cmd)
                                 Dim sdr1 As OleDbDataReader = cmd.ExecuteReader
-                                myWS.cells(nUstColumn, nUstRow).select()
+                                myWS.cells(nFirstRow, nFirstCol).select()
                                 'получаем первую строки подстановки
-                                j_t = 0
                                 While sdr1.Read()
                                     For i1 As Integer = 0 To 81
                                         ' Rows 6 to 87 are searched, with codes in column C. The
                                         ' five value fields go to columns D through H.
-                                        If myWS.cells(nUstColumn + i1, nUstRow - 1).value = sdr1(0) Then
+                                        If myWS.cells(nFirstRow + i1, nFirstCol - 1).value = sdr1(0) Then
                                             For j1 As Integer = 0 To 4
                                                 If sdr1(j1 + 1) IsNot DBNull.Value Then
-                                                    myWS.cells(nUstColumn + i1, nUstRow + j1).value = sdr1(j1 + 1)
+                                                    myWS.cells(nFirstRow + i1, nFirstCol + j1).value = sdr1(j1 + 1)
                                                 End If
                                             Next
                                             Exit For
@@ -338,8 +330,8 @@ Partial Module L_Аналитика
                                 sdr1.Close()
                             ElseIf i_t = 4 Then
                                 '---------------------------------------------------------
-                                nUstColumn = 7
-                                nUstRow = 3
+                                nFirstRow = 7
+                                nFirstCol = 3
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -353,18 +345,17 @@ Partial Module L_Аналитика
                                 cmd = New OleDbCommand(strSQL, cn)
                                 addDogParams(cmd)
                                 Dim sdr1 As OleDbDataReader = cmd.ExecuteReader
-                                myWS.cells(nUstColumn, nUstRow).select()
+                                myWS.cells(nFirstRow, nFirstCol).select()
                                 'получаем первую строки подстановки
-                                j_t = 0
                                 While sdr1.Read()
                                     For i1 As Integer = 0 To 2
                                         ' Only rows 7 to 9 are searched. Here the match key is
                                         ' КодПериодаАП rather than a КодСтроки, and its six values
                                         ' go to columns C through H.
-                                        If myWS.cells(nUstColumn + i1, nUstRow - 1).value = sdr1(0) Then
+                                        If myWS.cells(nFirstRow + i1, nFirstCol - 1).value = sdr1(0) Then
                                             For j1 As Integer = 0 To 5
                                                 If sdr1(j1 + 1) IsNot DBNull.Value Then
-                                                    myWS.cells(nUstColumn + i1, nUstRow + j1).value = sdr1(j1 + 1)
+                                                    myWS.cells(nFirstRow + i1, nFirstCol + j1).value = sdr1(j1 + 1)
                                                 End If
                                             Next
                                             Exit For
@@ -376,8 +367,8 @@ Partial Module L_Аналитика
 
                             ElseIf i_t = 5 Then
                                 '---------------------------------------------------------
-                                nUstColumn = 6
-                                nUstRow = 5
+                                nFirstRow = 6
+                                nFirstCol = 5
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -392,19 +383,18 @@ Partial Module L_Аналитика
                                 cmd = New OleDbCommand(strSQL, cn)
                                 addDogParams(cmd)
                                 Dim sdr1 As OleDbDataReader = cmd.ExecuteReader
-                                myWS.cells(nUstColumn, nUstRow).select()
+                                myWS.cells(nFirstRow, nFirstCol).select()
                                 'получаем первую строки подстановки
-                                j_t = 0
                                 While sdr1.Read()
                                     For i1 As Integer = 0 To 86
                                         ' This sheet keeps its row codes two columns left of the
                                         ' data, in column C, while the three values go to E, F and
                                         ' G. Column D is skipped, unlike the other sheets, where
                                         ' the code sits directly left of the first value.
-                                        If myWS.cells(nUstColumn + i1, nUstRow - 2).value = sdr1(0) Then
+                                        If myWS.cells(nFirstRow + i1, nFirstCol - 2).value = sdr1(0) Then
                                             For j1 As Integer = 0 To 2
                                                 If sdr1(j1 + 1) IsNot DBNull.Value Then
-                                                    myWS.cells(nUstColumn + i1, nUstRow + j1).value = sdr1(j1 + 1)
+                                                    myWS.cells(nFirstRow + i1, nFirstCol + j1).value = sdr1(j1 + 1)
                                                 End If
                                             Next
                                             Exit For
@@ -417,8 +407,8 @@ Partial Module L_Аналитика
 
                             ElseIf i_t = 6 Then
                                 '---------------------------------------------------------
-                                nUstColumn = 5
-                                nUstRow = 4
+                                nFirstRow = 5
+                                nFirstCol = 4
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -430,21 +420,20 @@ Partial Module L_Аналитика
                                 cmd = New OleDbCommand(strSQL, cn)
                                 addDogParams(cmd)
                                 Dim sdr1 As OleDbDataReader = cmd.ExecuteReader
-                                myWS.cells(nUstColumn, nUstRow).select()
+                                myWS.cells(nFirstRow, nFirstCol).select()
                                 'получаем первую строки подстановки
-                                j_t = 0
                                 While sdr1.Read()
                                     For i1 As Integer = 0 To 19
-                                        If myWS.cells(nUstColumn + i1, nUstRow - 1).value = sdr1(0) Then
+                                        If myWS.cells(nFirstRow + i1, nFirstCol - 1).value = sdr1(0) Then
                                             ' A template cell already holding "Х" is not
                                             ' overwritten with the violation volume. The damage
                                             ' sum in the next column is written either way.
-                                            If sdr1(1) IsNot DBNull.Value And myWS.cells(nUstColumn + i1, nUstRow).value <> "Х" Then
-                                                myWS.cells(nUstColumn + i1, nUstRow).value = sdr1(1)
+                                            If sdr1(1) IsNot DBNull.Value And myWS.cells(nFirstRow + i1, nFirstCol).value <> "Х" Then
+                                                myWS.cells(nFirstRow + i1, nFirstCol).value = sdr1(1)
 
                                             End If
                                             If sdr1(2) IsNot DBNull.Value Then
-                                                myWS.cells(nUstColumn + i1, nUstRow + 1).value = sdr1(2)
+                                                myWS.cells(nFirstRow + i1, nFirstCol + 1).value = sdr1(2)
                                             End If
                                             Exit For
                                         End If
@@ -456,8 +445,8 @@ Partial Module L_Аналитика
 
                             ElseIf i_t = 7 Then
                                 '---------------------------------------------------------
-                                nUstColumn = 7
-                                nUstRow = 3
+                                nFirstRow = 7
+                                nFirstCol = 3
                                 'программная настройка переменных
                                 myWS = myExcelApp.ActiveWorkbook.Sheets(listSheet(i_t))
                                 '----------------------------------------------------------------
@@ -470,15 +459,14 @@ Partial Module L_Аналитика
                                 cmd = New OleDbCommand(strSQL, cn)
                                 addDogParams(cmd)
                                 Dim sdr1 As OleDbDataReader = cmd.ExecuteReader
-                                myWS.cells(nUstColumn, nUstRow).select()
+                                myWS.cells(nFirstRow, nFirstCol).select()
                                 'получаем первую строки подстановки
-                                j_t = 0
                                 While sdr1.Read()
                                     For i1 As Integer = 0 To 7
                                         ' Rows 7 to 14 are searched, with codes in column B. The
                                         ' termination date goes to column C.
-                                        If myWS.cells(nUstColumn + i1, nUstRow - 1).value = sdr1(0) Then
-                                            myWS.cells(nUstColumn + i1, nUstRow).value = sdr1(1)
+                                        If myWS.cells(nFirstRow + i1, nFirstCol - 1).value = sdr1(0) Then
+                                            myWS.cells(nFirstRow + i1, nFirstCol).value = sdr1(1)
                                             Exit For
                                         End If
                                     Next

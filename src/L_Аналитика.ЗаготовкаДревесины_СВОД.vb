@@ -18,10 +18,9 @@ Partial Module L_Аналитика
                 ' Row 12 is the first data row on every sheet. The rows above it come from the
                 ' template, except cells B2 to B4, which are filled for each sheet.
                 Dim sRow As Integer = 12
-                Dim sCol As Integer = 1
                 ' Reused as a row counter. It first tests that the chosen type exists, and then
                 ' counts the district rows written on each sheet.
-                Dim sPhoto As Integer = 0
+                Dim nRows As Integer = 0
                 ' Templates and output folders are found from the process working directory, which
                 ' need not be the folder that holds the executable.
                 Dim sCurPath As String = IO.Directory.GetCurrentDirectory
@@ -39,7 +38,7 @@ Partial Module L_Аналитика
                 ' must end with exactly that suffix.
                 Dim cWSN As List(Of String) = New List(Of String) From {"3_Заготовка древесины_СВОД_субъект"}
                 ' Sheet names inside the template. Their order must match the queries in sFilArr
-                ' and the widths in row1, because index s walks all three lists together. The
+                ' and the column counts in colCounts, because index s walks all three lists together. The
                 ' first name is exactly 31 characters, the longest sheet name Excel accepts, so it
                 ' cannot take the full "_субъект" ending the others have.
                 Dim cDoc As List(Of String) = New List(Of String) From {"Заготовка древесины_СВОД_субъек", "рубка спелых_СВОД_субъект", "уход за лесами_СВОД_субъект", "вырубка погибших_СВОД_субъект", "рубка под объекты_СВОД_субъект", "как второй вид исп_СВОД_субъект", "прочие рубки_СВОД_субъект"}
@@ -203,7 +202,7 @@ Partial Module L_Аналитика
                                         " AND (Договоры.НомерДоговора = ОбъемыЗаготовкиДревесины.НомерДоговора) AND (Договоры.КодЛесничества = ОбъемыЗаготовкиДревесины.КодЛесничества) AND (Договоры.КодСубъектаРФ = ОбъемыЗаготовкиДревесины.КодСубъектаРФ) "
 
                 ' The sheet loop uses index s to pick the query, so this order must stay in step
-                ' with cDoc and row1.
+                ' with cDoc and colCounts.
                 Dim sFilArr As List(Of String) = New List(Of String) From {sFilAr1, sFilAr2, sFilAr3, sFilAr4, sFilAr5, sFilAr6, sFilAr7}
 
                 ' Single quotes in Num are doubled so the value stays one string literal in the
@@ -214,10 +213,9 @@ Partial Module L_Аналитика
                 ' share a name therefore come out as a single row.
                 Dim sGroup As String = "GROUP BY Словарь_Лесничеств.НаименованиеЛесничества  ORDER BY Словарь_Лесничеств.НаименованиеЛесничества;"
 
-                Dim sFARSel As List(Of String) = New List(Of String) From {sFilAr1, sFilAr2, sFilAr3, sFilAr4, sFilAr5, sFilAr6, sFilAr7}
                 ' Column count of each sheet's result, used as the right edge for formatting, the
                 ' grid and the bold totals row. It is 83 for the first query and 81 for the rest.
-                Dim row1 As List(Of Integer) = New List(Of Integer) From {83, 81, 81, 81, 81, 81, 81}
+                Dim colCounts As List(Of Integer) = New List(Of Integer) From {83, 81, 81, 81, 81, 81, 81}
                 Dim myCommand As OleDb.OleDbCommand
                 Dim myReader As OleDb.OleDbDataReader
                 Dim myReaderItog As OleDb.OleDbDataReader
@@ -243,17 +241,16 @@ Partial Module L_Аналитика
                         " WHERE Договоры.КодВидПраваПользования='" & Replace(Num, "'", "''") & "'"
                 myCommand = New OleDb.OleDbCommand(StrSQL, Conn)
                 myReader = myCommand.ExecuteReader()
-                sPhoto = 0
+                nRows = 0
 
                 While myReader.Read
-                    sPhoto += 1
+                    nRows += 1
                 End While
                 myReader.Close()
 
                 ' If no contracts match, no workbook is created and Excel is never started.
-                If sPhoto <> 0 Then
+                If nRows <> 0 Then
 
-                    cN = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                     ' Heading data for the report. The query has no WHERE clause. If с_Вход has
                     ' several rows, the loop keeps the last one read. If it has none, cPer and cSx
@@ -312,7 +309,7 @@ Partial Module L_Аналитика
                         While myReader.Read
                             Параметры.myWB = myXL.Workbooks.Open(filename:=cPath)
 
-                            ' Index s walks cDoc, sFilArr and row1 in parallel.
+                            ' Index s walks cDoc, sFilArr and colCounts in parallel.
                             For s As Integer = 0 To cDoc.Count - 1
                                 ' Each sheet starts its data at row 12. Every later position on
                                 ' the sheet is an offset from sRow.
@@ -342,9 +339,9 @@ Partial Module L_Аналитика
                                 myReaderItog = myCommand.ExecuteReader()
                                 ' The count is found by reading every row, because the data reader
                                 ' gives no row count in advance.
-                                sPhoto = 0
+                                nRows = 0
                                 While myReaderItog.Read
-                                    sPhoto += 1
+                                    nRows += 1
                                 End While
                                 myReaderItog.Close()
 
@@ -358,19 +355,19 @@ Partial Module L_Аналитика
                                 ' 5 districts fill rows 12–16, the totals land on row 17, and the
                                 ' signature starts on row 19. With no districts, the totals take
                                 ' row 12.
-                                Call CFRXLOut(Параметры.myWS, StrSQL, sRow + sPhoto, 1)
+                                Call CFRXLOut(Параметры.myWS, StrSQL, sRow + nRows, 1)
                                 ' Formatting and the grid are applied only when districts were
                                 ' found. The grid runs from A12 through the totals row and across
-                                ' row1(s) columns.
-                                If sPhoto <> 0 Then
-                                    Call ФорматированиеФайла(Параметры.myWS, sRow + sPhoto, row1(s))
-                                    Сетка(Параметры.myWS, 12, 1, sRow + sPhoto, row1(s))
+                                ' colCounts(s) columns.
+                                If nRows <> 0 Then
+                                    Call ФорматированиеФайла(Параметры.myWS, sRow + nRows, colCounts(s))
+                                    Сетка(Параметры.myWS, 12, 1, sRow + nRows, colCounts(s))
                                 Else
                                 End If
-                                СтрокаЖирно(Параметры.myWS, sRow + sPhoto, 1, row1(s))
+                                СтрокаЖирно(Параметры.myWS, sRow + nRows, 1, colCounts(s))
                                 ' The signature is placed two rows below the totals row, at column
                                 ' 76.
-                                L_Подпись(Параметры.myWS, sRow + sPhoto + 2, 76)
+                                L_Подпись(Параметры.myWS, sRow + nRows + 2, 76)
                                 Параметры.myWS.cells(1, 1).select()
                                 Параметры.myWS = Nothing
                             Next

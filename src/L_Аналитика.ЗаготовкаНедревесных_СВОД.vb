@@ -20,14 +20,13 @@ Partial Module L_Аналитика
             Dim oExcel As Object = Nothing
             Try
                 Dim rIndex As Integer = 11
-                Dim Row As Integer = 1
                 Dim a As Integer = 0
                 ' Templates and outputs are resolved relative to the process working directory,
                 ' not the executable's folder.
                 Dim ПутьТекКаталога As String = System.IO.Directory.GetCurrentDirectory()
                 Dim s1 As String = ""
                 Dim s2 As String = ""
-                Dim FileDialog As String
+                Dim TemplateFile As String
                 Dim str2 As String
                 Dim strFile As String
                 L_АктВыполненияРабот.L_СозданиеПапки_ПодПапки()
@@ -56,7 +55,6 @@ Partial Module L_Аналитика
                 ' string.
                 Dim WhereNum As String = "WHERE (((Договоры.КодВидПраваПользования)='" & CStr(Num) & "'))"
                 Dim GruppOrder As String = "GROUP BY Словарь_Лесничеств.НаименованиеЛесничества  ORDER BY Словарь_Лесничеств.НаименованиеЛесничества;"
-                Dim st = New List(Of String) From {dt1}
 
                 ' Last used column of each sheet, in the same order as Massdtabs and MassSQL. Each
                 ' value is one name column plus 6 columns per usage code in the matching query.
@@ -69,9 +67,9 @@ Partial Module L_Аналитика
                 ' Checks every template first, so a missing file stops the run before Excel is
                 ' started or any output is deleted.
                 For k = 0 To MassFiles.Count - 1
-                    FileDialog = ПутьТекКаталога & "\Шаблоны\" & MassFiles(k) & ".xlsx"
+                    TemplateFile = ПутьТекКаталога & "\Шаблоны\" & MassFiles(k) & ".xlsx"
                     ' Dir returns an empty string when the file does not exist.
-                    If Dir(FileDialog) = "" Then
+                    If Dir(TemplateFile) = "" Then
                         MsgBox("В текущей директории не найден файл шаблона " & MassFiles(k) & ".xlsx")
                         Exit Sub
                     End If
@@ -92,7 +90,6 @@ Partial Module L_Аналитика
                 oDr.Close()
 
                 If a <> 0 Then
-                    Dim strDate As String = Year(Now()) & "_" & Month(Now()) & "_" & Microsoft.VisualBasic.DateAndTime.Day(Now())
                     ' The loop keeps the values of the last row read. With no row, s1 and s2 stay
                     ' empty and the header cells are left blank.
                     sSQL = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование " &
@@ -112,7 +109,7 @@ Partial Module L_Аналитика
                     ' called instead.
                     oExcel = CreateObject("Excel.Application")
                     For i = 0 To MassFiles.Count - 1
-                        FileDialog = ПутьТекКаталога & "\Шаблоны\" & MassFiles(i) & ".xlsx"
+                        TemplateFile = ПутьТекКаталога & "\Шаблоны\" & MassFiles(i) & ".xlsx"
                         ' Month and day are not zero-padded, so folder names vary in length.
                         str2 = ПутьТекКаталога & "\Выходные_документы\" & Year(Now()) & "_" & Month(Now()) & "_" & Microsoft.VisualBasic.DateAndTime.Day(Now())
                         ' Num 1 and 2 get their own file prefixes; every other value falls through
@@ -141,7 +138,7 @@ Partial Module L_Аналитика
                             ' Opens the template itself. It is later stored under strFile by
                             ' SaveAs and closed without saving, so the template is not
                             ' overwritten.
-                            myWB = oExcel.Workbooks.Open(filename:=FileDialog)
+                            myWB = oExcel.Workbooks.Open(filename:=TemplateFile)
                             For s = 0 To Massdtabs.Count - 1
                                 ' Data always start at row 11 on every sheet; the grid at the
                                 ' Сетка call uses the same row.

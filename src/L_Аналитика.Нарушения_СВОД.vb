@@ -7,11 +7,11 @@ Partial Module L_Аналитика
         Using conn = New OleDbConnection(String.Format(strConnBD, strBD))
             Dim objXL = Nothing
             Try
-                Dim i As Integer = 9, iLess As Integer = 1, iStr As Integer = 0
+                Dim i As Integer = 9, iStr As Integer = 0
                 Dim expfile As String = System.IO.Directory.GetCurrentDirectory
 
                 Dim Period As String = ""
-                Dim God As String = ""
+                Dim SubjectName As String = ""
 
                 L_СозданиеПапки_ПодПапки()
 
@@ -50,20 +50,18 @@ Partial Module L_Аналитика
                 myReader3.Close()
 
                 If iStr <> 0 Then
-                    Dim DateNow As String
-                    DateNow = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
                     selectString = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование " &
                         " FROM (с_Вход INNER JOIN Словарь_СубъектовРФ ON с_Вход.КодСубъектаРФ = Словарь_СубъектовРФ.КодСубъектаРФ) INNER JOIN Сп_ПериодОтчёта ON с_Вход.Период = Сп_ПериодОтчёта.КодПериодаОтчёта;"
                     myCommand3 = New OleDbCommand(selectString, conn)
                     myReader3 = myCommand3.ExecuteReader()
-                    ' Only the last row read is kept. If the table is empty, Period and God stay
+                    ' Only the last row read is kept. If the table is empty, Period and SubjectName stay
                     ' "" and cells B3 and B4 come out blank.
                     While myReader3.Read
                         ' Gives the form "за <period name> <year> года".
                         Period = "за " & myReader3.Item(2) & " " & myReader3.Item(1) & " года"
-                        ' God receives column 0, the subject name, which goes to B4.
-                        God = myReader3.Item(0)
+                        ' Column 0 is the subject name, which goes to B4.
+                        SubjectName = myReader3.Item(0)
                     End While
                     myReader3.Close()
 
@@ -116,7 +114,7 @@ Partial Module L_Аналитика
 
                                 myWS.cells(2, 2).value = myReader3.Item(1)
                                 myWS.cells(3, 2).value = Period ' за 1 квартал 2018 года
-                                myWS.cells(4, 2).value = God ' 1 квартал 2018 года
+                                myWS.cells(4, 2).value = SubjectName
 
                                 ' Each violation type gets two columns, volume then damage (0101
                                 ' and 0102 for code '010'). Types without a volume get the literal

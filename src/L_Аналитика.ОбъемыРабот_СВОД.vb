@@ -13,19 +13,18 @@ Partial Module L_Аналитика
         Using cn As New OleDb.OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
             ' Excel is held as a late-bound Object, so calls on it and on its sheets are
             ' resolved at run time and need Option Strict Off.
-            Dim stCatIn As Object = Nothing
+            Dim myXL As Object = Nothing
             Try
                 ' Data starts at row 13 on every sheet. The total, grid and signature rows are all
                 ' computed from this value.
                 Dim k As Integer = 13        'начальная строка в которой будут выводится данные
-                Dim s1 As Integer = 1        'количество повторений для записи Итого по субъекту
 
-                Dim stCopyInFile As Integer = 0
+                Dim nRows As Integer = 0
                 Dim stCat As String
                 stCat = System.IO.Directory.GetCurrentDirectory
 
-                Dim stNasPunkt2015 = ""
-                Dim stNasPunkt2015Head = ""
+                Dim stPeriod = ""
+                Dim stSubject = ""
 
                 Dim stCatOutIn As String
                 Dim OutFileName As String
@@ -337,7 +336,6 @@ Partial Module L_Аналитика
                 ' NumCol(S) is passed as the column bound to the formatting, bold and grid calls
                 ' for sheet S, in the same index order as ListNameWS.
                 Dim NumCol = New List(Of Integer) From {72, 94, 65}
-                Dim ListNameWSTemplates As List(Of String) = New List(Of String) From {stLinkCellsKuOIP}
 
                 '--подключение к БД----------------------------------------------------------------------------------------
                 cn.Open()
@@ -351,19 +349,17 @@ Partial Module L_Аналитика
                 ' joins to Сп_ВидПраваПользования, and the run ends with the no-data message.
                 Dim Command = New System.Data.OleDb.OleDbCommand(stLinkCellsK, cn)
                 Dim DataReader = Command.ExecuteReader
-                ' stCopyInFile is reused. Here it counts the matching right-code rows; later it
+                ' nRows is reused. Here it counts the matching right-code rows; later it
                 ' holds the district row count of each sheet.
-                stCopyInFile = 0
+                nRows = 0
                 Do While DataReader.Read
-                    stCopyInFile = stCopyInFile + 1
+                    nRows = nRows + 1
                 Loop
                 DataReader.Close()
 
                 '-----создание таблицы Excel-----------------------------------------------------------------------------
 
-                If stCopyInFile <> 0 Then
-                    Dim NewUplDateD As String
-                    NewUplDateD = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
+                If nRows <> 0 Then
                     stLinkCellsK = "SELECT Словарь_СубъектовРФ.НаименованиеСубъектаРФ, с_Вход.Год, Сп_ПериодОтчёта.Наименование  " _
                     & "FROM (с_Вход INNER JOIN Словарь_СубъектовРФ ON с_Вход.КодСубъектаРФ = Словарь_СубъектовРФ.КодСубъектаРФ) INNER " _
                     & "JOIN Сп_ПериодОтчёта ON с_Вход.Период = Сп_ПериодОтчёта.КодПериодаОтчёта;"
@@ -377,15 +373,15 @@ Partial Module L_Аналитика
                     ' subject stay empty strings and the header cells are written blank.
                     Do While DataReader.Read
                         ' Item(2) comes before Item(1), giving "за <period name> <year> года".
-                        stNasPunkt2015 = "за " & DataReader.Item(2) & " " & DataReader.Item(1) & " года"
-                        stNasPunkt2015Head = DataReader.Item(0)
+                        stPeriod = "за " & DataReader.Item(2) & " " & DataReader.Item(1) & " года"
+                        stSubject = DataReader.Item(0)
                     Loop
                     DataReader.Close()
 
 
                     '-----------------------------------------------------------
                     'запуск Excel приложения и открытие рабочей книги ---------
-                    stCatIn = CreateObject("Excel.Application")
+                    myXL = CreateObject("Excel.Application")
 
                     For f As Integer = 0 To TemplatesFileNAme.Count - 1
                         mydir = stCat + "\Шаблоны\" & TemplatesFileNAme(f) & ".xlsx"
@@ -422,14 +418,14 @@ Partial Module L_Аналитика
                             ' k is reset for every workbook, and nothing else in the loop changes
                             ' it, so each sheet's data starts at row 13.
                             k = 13
-                            With stCatIn
+                            With myXL
                                 Параметры.myWB = .Workbooks.Open(filename:=mydir)
                                 For S = 0 To ListNameWS.Count - 1
                                     Параметры.myWS = .ActiveWorkbook.Sheets(ListNameWS(S))
                                     Параметры.myWS.select
                                     Параметры.myWS.cells(2, 2).value = DataReader.Item(1)
-                                    Параметры.myWS.cells(3, 2).value = stNasPunkt2015
-                                    Параметры.myWS.cells(4, 2).value = stNasPunkt2015Head
+                                    Параметры.myWS.cells(3, 2).value = stPeriod
+                                    Параметры.myWS.cells(4, 2).value = stSubject
 
                                     ' The query text, the right-code filter and the grouping are
                                     ' joined with spaces. stLinkCellsK is rebuilt here for every
@@ -452,9 +448,9 @@ Partial Module L_Аналитика
                                     Command = New System.Data.OleDb.OleDbCommand(stLinkCellsK, cn)
                                     Dim dataReader1 As OleDb.OleDbDataReader
                                     dataReader1 = Command.ExecuteReader
-                                    stCopyInFile = 0
+                                    nRows = 0
                                     Do While dataReader1.Read
-                                        stCopyInFile = stCopyInFile + 1
+                                        nRows = nRows + 1
                                     Loop
                                     dataReader1.Close()
                                     ' The total row reuses this sheet's query text minus its first
@@ -468,20 +464,20 @@ Partial Module L_Аналитика
                                     stLinkCellsK = "SELECT 'Итого ' AS " & Microsoft.VisualBasic.Right(stLinkCellsMass(S), Len(stLinkCellsMass(S)) - 26) & stLinkCells1
 
                                     'форматирование файла
-                                    ФорматированиеФайла(Параметры.myWS, k + stCopyInFile, NumCol(S))
+                                    ФорматированиеФайла(Параметры.myWS, k + nRows, NumCol(S))
                                     ' The total row is written directly under the last district
                                     ' row, after the formatting call for that row.
-                                    CFRXLOut(Параметры.myWS, stLinkCellsK, k + stCopyInFile, 1)
-                                    СтрокаЖирно(Параметры.myWS, k + stCopyInFile, 1, NumCol(S))
+                                    CFRXLOut(Параметры.myWS, stLinkCellsK, k + nRows, 1)
+                                    СтрокаЖирно(Параметры.myWS, k + nRows, 1, NumCol(S))
                                     ' With no district rows the total lands on row k itself and
                                     ' the grid is skipped. The formatting and bold calls still run
                                     ' on that row.
-                                    If stCopyInFile <> 0 Then
-                                        Сетка(Параметры.myWS, 11, 1, k + stCopyInFile, NumCol(S))
+                                    If nRows <> 0 Then
+                                        Сетка(Параметры.myWS, 11, 1, k + nRows, NumCol(S))
                                     End If
 
                                     ' The signature block starts one row below the total row.
-                                    L_Подпись(Параметры.myWS, k + stCopyInFile + 1, 50)
+                                    L_Подпись(Параметры.myWS, k + nRows + 1, 50)
 
                                     Параметры.myWS.cells(1, 1).select            'переход на 1 сроку
 
@@ -510,8 +506,8 @@ Partial Module L_Аналитика
 
                     ' Excel is quit only after all templates are done. When an exception is
                     ' thrown, only the catch block deals with the Excel process.
-                    stCatIn.Quit
-                    stCatIn = Nothing
+                    myXL.Quit
+                    myXL = Nothing
                     cn.Close()
 
                     L_Выполнение_ПБ.Close()
@@ -526,7 +522,7 @@ Partial Module L_Аналитика
                 ' KillKillEXCEL.
                 If Err.Number = 55 Then
                     MsgBox("Файл с именем 6-ОИП_Договоры_6_Объемы работ.xlsx открыт. Закройте файл и повторите операцию.")
-                    If stCatIn IsNot Nothing Then stCatIn.Quit
+                    If myXL IsNot Nothing Then myXL.Quit
                 Else
                     MsgBox(Err.Number & ": " & ex.Message)
                     KillKillEXCEL()

@@ -22,8 +22,8 @@ Partial Module L_Аналитика
 
             myWB = myExcel.Workbooks.Open(filename:=strInput)
 
-            ' This 6x6 block is pasted at columns 6 to 11, which lines up with the right edge of
-            ' the 11-column report.
+            ' This 6x6 block is pasted with its top-left cell at (myRow, myCol), covering columns
+            ' myCol to myCol + 5.
             myWB.Sheets("Подпись").Range(myWB.Sheets("Подпись").cells(1, 1), myWB.Sheets("Подпись").cells(6, 6)).copy
 
             myWS.Range(myWS.Cells(myRow, myCol), myWS.cells(myRow + 5, myCol + 5)).Select
@@ -90,7 +90,6 @@ Partial Module L_Аналитика
                     MsgBox("Нет данных!!!")
 
                 Else
-                    Dim strF As String = Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now)
 
 
 

@@ -8,11 +8,11 @@ Partial Module L_Аналитика
         Using cn As New OleDbConnection(String.Format(strConnBD, strBD))
             Dim appXL As Object = Nothing
             Try
-                Dim stolb As Integer = 10 'нумерация строк
+                Dim startRow As Integer = 10 'нумерация строк
                 Dim i As Integer = 1
                 Dim iRazd As Integer = 0
                 Dim DirCurrent As String = System.IO.Directory.GetCurrentDirectory 'получение текущей дериктории
-                Dim WriteDateStart As String = "", WriteDateEnd As String = "" 'объявление переменных
+                Dim WriteDateStart As String = "", WriteSubjectName As String = "" 'объявление переменных
                 Dim FillFileName As String
                 Dim SaveFileName As String
                 Dim iDog As Integer
@@ -57,7 +57,7 @@ Partial Module L_Аналитика
                     ' заполнение переменных данными из БД ( reader )
                     While rid1.Read()
                         WriteDateStart = "за " & rid1(2) & " " & rid1(1) & " года"
-                        WriteDateEnd = rid1.Item(0) 'заполнение значением переменной из запроса 
+                        WriteSubjectName = rid1.Item(0) 'заполнение значением переменной из запроса 
                     End While
                     rid1.Close()
                     appXL = CreateObject("Excel.Application") 'создание переменной для запуска Excel                
@@ -66,17 +66,17 @@ Partial Module L_Аналитика
                         FillFileName = DirCurrent & "\Шаблоны\" & name_file(y) & ".xlsx" 'путь к файлу-шаблону
                         ' The dated folder uses year, month and day without zero padding. The
                         ' completion message builds the same name again from Now.
-                        Dim SaveFielName As String = DirCurrent & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) 'полный путь к выходному файлу
+                        Dim SaveFolder As String = DirCurrent & "\Выходные_документы\" & Year(Now) & "_" & Month(Now) & "_" & Microsoft.VisualBasic.Day(Now) 'полный путь к папке выходных файлов
                         If Num = "1" Then
                             ' Dropping the last 13 characters removes "_СВОД_субъект" from the
                             ' template name, leaving "8_Прекращение права пользования" after the
                             ' prefix. Num "1" gives the lease prefix, "2" the ПБП prefix, and any
                             ' other value the БП prefix.
-                            SaveFileName = SaveFielName & "\6-ОИП_аренда_" & Left(name_file(y), Len(name_file(y)) - 13) & ".xlsx" 'выходной файл имя.xlsx
+                            SaveFileName = SaveFolder & "\6-ОИП_аренда_" & Left(name_file(y), Len(name_file(y)) - 13) & ".xlsx" 'выходной файл имя.xlsx
                         ElseIf Num = "2" Then
-                            SaveFileName = SaveFielName & "\6-ОИП_ПБП_" & Left(name_file(y), Len(name_file(y)) - 13) & ".xlsx" 'выходной файл имя.xlsx
+                            SaveFileName = SaveFolder & "\6-ОИП_ПБП_" & Left(name_file(y), Len(name_file(y)) - 13) & ".xlsx" 'выходной файл имя.xlsx
                         Else
-                            SaveFileName = SaveFielName & "\6-ОИП_БП_" & Left(name_file(y), Len(name_file(y)) - 13) & ".xlsx" 'выходной файл имя.xlsx
+                            SaveFileName = SaveFolder & "\6-ОИП_БП_" & Left(name_file(y), Len(name_file(y)) - 13) & ".xlsx" 'выходной файл имя.xlsx
                         End If
                         ' An output file left from an earlier run on the same day is deleted
                         ' first, so SaveAs writes a fresh file.
@@ -93,7 +93,7 @@ Partial Module L_Аналитика
                         While rid4.Read()
                             ' Data rows always start at row 10 of the template, below the title
                             ' lines in rows 2 to 4.
-                            stolb = 10 'нумерация строк
+                            startRow = 10 'нумерация строк
                             myWB = appXL.Workbooks.Open(filename:=FillFileName) 'открываем рабочую книгу и помещаем её в переменную
                             'Цикл по листам
                             Dim num_l As Integer = 0
@@ -104,7 +104,7 @@ Partial Module L_Аналитика
                                 'Подстановка значений в титульной части
                                 myWS.cells(2, 1).value = rid4.Item(1)
                                 myWS.cells(3, 1).value = WriteDateStart
-                                myWS.cells(4, 1).value = WriteDateEnd
+                                myWS.cells(4, 1).value = WriteSubjectName
                                 Dim vb As String
                                 ' This returns one row per district. Each termination code 100,
                                 ' 200, 300, 400, 500, 610 and 620 gets its own column counted by
@@ -129,7 +129,7 @@ Partial Module L_Аналитика
                                 L_Выполнение_ПБ.Show()
                                 L_Выполнение_ПБ.LabelFile.Text = "Заполнение файла " & Left(name_file(y), Len(name_file(y)) - 13) & vbNewLine & rid4.Item(1)
                                 ' Вызов процедуры заполнения данными из БД
-                                CFRXLOut(myWS, vb, stolb, 1)
+                                CFRXLOut(myWS, vb, startRow, 1)
                                 '----------------Подсчёт количества строк (groupby или distinjt для подсчёта )-------------------
                                 cmd2 = New OleDbCommand(vb, cn)
                                 Dim rid3 As OleDbDataReader = cmd2.ExecuteReader() 'выполнение запроса
@@ -156,19 +156,19 @@ Partial Module L_Аналитика
                                 "(Договоры.КодСубъектаРФ = Прекращение.КодСубъектаРФ))  " & _
                                 "ON РеестрЛесопользователей.Id_LP = Договоры.Id_LP " & _
                                 " WHERE(((Сп_ВидПраваПользования.КодВидПраваПользования) = '" & NumSql & "')) GROUP BY 'Итого ' ;"
-                                CFRXLOut(myWS, StFinit, stolb + iDog, 1)
+                                CFRXLOut(myWS, StFinit, startRow + iDog, 1)
                                 '#################################Форматированиесетка######################################
                                 'Установка формата столбца наименования
-                                ФорматированиеФайла_QueryTables(myWS, stolb + iDog, 8)
-                                СтрокаЖирно(myWS, stolb + iDog, 1, 8)
+                                ФорматированиеФайла_QueryTables(myWS, startRow + iDog, 8)
+                                СтрокаЖирно(myWS, startRow + iDog, 1, 8)
                                 ' The grid spans row 10 through the total row. With no district
                                 ' rows it is skipped and only the total row is formatted.
                                 If iDog <> 0 Then
-                                    Сетка(myWS, 10, 1, stolb + iDog, 8)
+                                    Сетка(myWS, 10, 1, startRow + iDog, 8)
                                 End If
                                 ' The signature goes in column 3, two rows below the total row, so
                                 ' a total in row 15 puts it in row 17.
-                                L_Подпись(myWS, stolb + iDog + 2, 3)
+                                L_Подпись(myWS, startRow + iDog + 2, 3)
                                 myWS.cells(1, 1).select() 'выделение ячейки для "закрепления" 
                                 myWS = Nothing 'мусор
                             Next
