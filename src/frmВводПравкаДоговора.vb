@@ -15,7 +15,6 @@ Partial Public Class frmВводПравкаДоговора
     Private cdDate_ As String
     Private _leaseholderId As String
 
-    'Переменные для проверки заполнени Tbles c TableLayoutPanel
 
 #End Region
 

@@ -2,7 +2,7 @@ Partial Public Class frmВводПравкаДоговора
     Inherits System.Windows.Forms.Form
 
 #Region "   Обрабатываем ввод"
-    Private Sub dtGrid_3_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles VolumesGrid.CellValueChanged
+    Private Sub VolumesGrid_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles VolumesGrid.CellValueChanged
         Try
             Dim ss As Double
             Dim dd As Double
@@ -78,7 +78,7 @@ Partial Public Class frmВводПравкаДоговора
         Catch ex As Exception
             ' Only the duplicate-key error is ignored, matched by its Russian message text, so it
             ' is recognised only when messages are in that language.
-            If ex.Message.ToString <> "Элемент с тем же ключом уже был добавлен." Then
+            If ex.Message <> "Элемент с тем же ключом уже был добавлен." Then
                 MsgBox(ex.Message & "")
             End If
         End Try
@@ -87,7 +87,7 @@ Partial Public Class frmВводПравкаДоговора
     Private Sub dtGrid_5_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dtGrid_5.CellValueChanged
         Try
             Dim s, r As Double
-            Dim jjjj As Integer = 99
+            Dim rentIdx As Integer = 99
             If e.RowIndex < 0 Then Exit Sub
             ' The date is stamped before the zero check, so a cleared cell still marks the row.
             ' e.RowIndex doubles as the table row index.
@@ -105,19 +105,19 @@ Partial Public Class frmВводПравкаДоговора
 
             s = 0 : r = 0
             ' Positions 0–2 are the non-Факт columns and 3–5 the Факт ones. Editing a budget
-            ' column points jjjj at its rent column. 99 means the column has no row total.
+            ' column points rentIdx at its rent column. 99 means the column has no row total.
             If ss.GetRange(1, 2).Contains(sender.Columns(e.ColumnIndex).Name) Then
-                jjjj = 0
+                rentIdx = 0
             ElseIf ss.GetRange(4, 2).Contains(sender.Columns(e.ColumnIndex).Name) Then
-                jjjj = 3
+                rentIdx = 3
             End If
-            If jjjj <> 99 Then
-                Double.TryParse(Convert.ToString(sender.Rows(e.RowIndex).Cells(ss(jjjj + 1)).Value), s)
-                Double.TryParse(Convert.ToString(sender.Rows(e.RowIndex).Cells(ss(jjjj + 2)).Value), r)
+            If rentIdx <> 99 Then
+                Double.TryParse(Convert.ToString(sender.Rows(e.RowIndex).Cells(ss(rentIdx + 1)).Value), s)
+                Double.TryParse(Convert.ToString(sender.Rows(e.RowIndex).Cells(ss(rentIdx + 2)).Value), r)
                 s = s + r
                 ' Rent is the sum of the two budget cells, rounded to 2 places, e.g. 1200.5 +
                 ' 300.25 = 1500.75. A zero sum is written as 0, not DBNull.
-                sender.Rows(e.RowIndex).Cells(ss(jjjj)).Value = Math.Round(s, 2)
+                sender.Rows(e.RowIndex).Cells(ss(rentIdx)).Value = Math.Round(s, 2)
             End If
 
             s = 0 : r = 0
@@ -153,7 +153,6 @@ Partial Public Class frmВводПравкаДоговора
             Dim tr As OleDb.OleDbTransaction = cn.BeginTransaction
             Dim cm As New OleDb.OleDbCommand
             Dim sScript As String = ""
-            Dim sName As String = ""
             Dim list As New List(Of String)
             Dim q As Boolean = True
             cm.Connection = cn
@@ -177,7 +176,7 @@ Partial Public Class frmВводПравкаДоговора
                     cm.ExecuteNonQuery()
                 End If
 
-                ' The section's rows are deleted and all of them re-inserted in the same
+                ' The section's rows are deleted and re-inserted in the same
                 ' transaction, so a failure rolls back the whole section.
                 sScript = String.Format("DELETE FROM {0} WHERE КодСубъектаРФ=? AND КодЛесничества=? AND НомерДоговора=? AND ДатаДоговора={1}", dtName, convertDate(cdDate_))
                 cm.CommandText = sScript
@@ -252,7 +251,7 @@ Partial Public Class frmВводПравкаДоговора
                 tr.Rollback()
                 ' Callers get an empty string on success, or this text naming the section on
                 ' failure.
-                Return "Ошибка в разделе " & dtName & vbNewLine & ex.Message.ToString
+                Return "Ошибка в разделе " & dtName & vbNewLine & ex.Message
             Finally
                 cn.Close()
             End Try

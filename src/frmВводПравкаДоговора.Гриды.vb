@@ -102,7 +102,7 @@ Partial Public Class frmВводПравкаДоговора
     ''' <summary>
     ''' Колесо мыши над списками раздела 1 прокручивает страницу, а не меняет выбранное значение.
     ''' </summary>
-    Private Sub buttonHandler(sender As Object, e As MouseEventArgs)
+    Private Sub cmbox_MouseWheel(sender As Object, e As MouseEventArgs)
         Dim hme = TryCast(e, HandledMouseEventArgs)
         If hme IsNot Nothing Then hme.Handled = True
     End Sub

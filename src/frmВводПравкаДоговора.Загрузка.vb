@@ -24,7 +24,7 @@ Partial Public Class frmВводПравкаДоговора
     ''' Runs after closing. Without an ended-contracts form, the contract list is refreshed and
     ''' shown again; with one, that form reloads its data instead.
     ''' </summary>
-    Private Sub frmДоговоры_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmВводПравкаДоговора_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Try
             Cursor.Current = Cursors.WaitCursor
 
@@ -153,7 +153,7 @@ Partial Public Class frmВводПравкаДоговора
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при закрытии формы")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при закрытии формы")
         End Try
     End Sub
 
@@ -163,11 +163,11 @@ Partial Public Class frmВводПравкаДоговора
 
     Private Sub frmВводПравкаДоговора_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            AddHandler cmbox_ОснованиеПредоставления.MouseWheel, AddressOf buttonHandler
-            AddHandler cmbox_ВидПользования.MouseWheel, AddressOf buttonHandler
-            AddHandler cmbox_ОснованиеПредСтар.MouseWheel, AddressOf buttonHandler
-            AddHandler cmbox_РазработчОсвоен.MouseWheel, AddressOf buttonHandler
-            AddHandler cmbox_СрокДействия.MouseWheel, AddressOf buttonHandler
+            AddHandler cmbox_ОснованиеПредоставления.MouseWheel, AddressOf cmbox_MouseWheel
+            AddHandler cmbox_ВидПользования.MouseWheel, AddressOf cmbox_MouseWheel
+            AddHandler cmbox_ОснованиеПредСтар.MouseWheel, AddressOf cmbox_MouseWheel
+            AddHandler cmbox_РазработчОсвоен.MouseWheel, AddressOf cmbox_MouseWheel
+            AddHandler cmbox_СрокДействия.MouseWheel, AddressOf cmbox_MouseWheel
 
             ' When this is False, the "ДальГа" row and its controls are collapsed to zero height
             ' instead of being removed, so the layout indexes stay unchanged.
@@ -222,20 +222,19 @@ Partial Public Class frmВводПравкаДоговора
     End Sub
 
     ''' <summary>
-    ''' tableArr and namereaderArr are paired by index: each combo name must sit at the same
+    ''' comboNames and dictNames are paired by index: each combo name must sit at the same
     ''' position as its dictionary table. Any exception is shown and makes this return False, and the
     ''' remaining lists are left unfilled.
     ''' </summary>
     Private Function m_ОбновитьСписки() As Boolean
-        Dim tableArr As List(Of String) = New List(Of String) From {"cmbox_ВидПользования", "cmbox_ОснованиеПредоставления", "cmbox_СрокДействия", "cmbox_РазработчОсвоен", "cmbox_ОснованиеПредСтар"}
-        Dim namereaderArr As List(Of String) = New List(Of String) From {"Сп_ВидПраваПользования", "Сп_ОснованиеПредоставленияУчастка", "Сп_СрокДействия", "Сп_РазработчикиПроектов", "Сп_ОснованиеПредоставленияУчасткаСтар"}
+        Dim comboNames As List(Of String) = New List(Of String) From {"cmbox_ВидПользования", "cmbox_ОснованиеПредоставления", "cmbox_СрокДействия", "cmbox_РазработчОсвоен", "cmbox_ОснованиеПредСтар"}
+        Dim dictNames As List(Of String) = New List(Of String) From {"Сп_ВидПраваПользования", "Сп_ОснованиеПредоставленияУчастка", "Сп_СрокДействия", "Сп_РазработчикиПроектов", "Сп_ОснованиеПредоставленияУчасткаСтар"}
         Try
             Dim tblдатаView As DataView
 
             ' A copy is filtered so the shared table's own default view keeps its sort and filter
             ' for other forms.
-            Dim tblSL = Параметры.ds.Tables("Словарь_Лесничеств").Copy
-            tblдатаView = tblSL.DefaultView
+            tblдатаView = Параметры.ds.Tables("Словарь_Лесничеств").Copy.DefaultView
             tblдатаView.Sort = " КодЛесничества"
 
             With Me.cmbox_Лесничество
@@ -257,40 +256,40 @@ Partial Public Class frmВводПравкаДоговора
             End With
 
 
-            For iC = 0 To tableArr.Count - 1
-                tblдатаView = Параметры.ds.Tables(namereaderArr(iC)).Copy.DefaultView
+            For iC = 0 To comboNames.Count - 1
+                tblдатаView = Параметры.ds.Tables(dictNames(iC)).Copy.DefaultView
 
                 Dim cmb As ComboBox
 
                 ' The combo is searched for by name in three panels. Controls.Item returns Nothing
                 ' for a missing name, so Contains fails and the next panel is tried; if the last
                 ' panel lacks it too, cmb is Nothing and the loop ends in the Catch.
-                If tbllayoutpanel_0_ОбщиеСведения.Controls.Contains(tbllayoutpanel_0_ОбщиеСведения.Controls.Item(tableArr(iC))) Then
-                    cmb = tbllayoutpanel_0_ОбщиеСведения.Controls.Item(tableArr(iC))
-                ElseIf TableLayoutPanel1.Controls.Contains(TableLayoutPanel1.Controls.Item(tableArr(iC))) Then
-                    cmb = TableLayoutPanel1.Controls.Item(tableArr(iC))
+                If tbllayoutpanel_0_ОбщиеСведения.Controls.Contains(tbllayoutpanel_0_ОбщиеСведения.Controls.Item(comboNames(iC))) Then
+                    cmb = tbllayoutpanel_0_ОбщиеСведения.Controls.Item(comboNames(iC))
+                ElseIf TableLayoutPanel1.Controls.Contains(TableLayoutPanel1.Controls.Item(comboNames(iC))) Then
+                    cmb = TableLayoutPanel1.Controls.Item(comboNames(iC))
                 Else
-                    cmb = tblPanel_Old.Controls.Item(tableArr(iC))
+                    cmb = tblPanel_Old.Controls.Item(comboNames(iC))
                 End If
 
 
                 With cmb
                     ' The first column is the code. The second column is the text shown, or the
                     ' first one again when the table has only one column.
-                    .ValueMember = Параметры.ds.Tables(namereaderArr(iC)).Columns(0).ColumnName.ToString()
+                    .ValueMember = Параметры.ds.Tables(dictNames(iC)).Columns(0).ColumnName
 
-                    If Параметры.ds.Tables(namereaderArr(iC)).Columns.Count = 1 Then
-                        .DisplayMember = Параметры.ds.Tables(namereaderArr(iC)).Columns(0).ColumnName.ToString()
+                    If Параметры.ds.Tables(dictNames(iC)).Columns.Count = 1 Then
+                        .DisplayMember = Параметры.ds.Tables(dictNames(iC)).Columns(0).ColumnName
                     Else
-                        .DisplayMember = Параметры.ds.Tables(namereaderArr(iC)).Columns(1).ColumnName.ToString()
+                        .DisplayMember = Параметры.ds.Tables(dictNames(iC)).Columns(1).ColumnName
                     End If
 
                     ' The developers list is filled with plain strings, not bound, so m_Видформы
                     ' can later add a stored name missing from the dictionary. Items cannot be
                     ' added to a combo bound through DataSource.
-                    If namereaderArr(iC) = "Сп_РазработчикиПроектов" Then
-                        For i = 0 To Параметры.ds.Tables(namereaderArr(iC)).Rows.Count - 1
-                            .Items.Add(Параметры.ds.Tables(namereaderArr(iC)).Rows.Item(i).Item(0).ToString)
+                    If dictNames(iC) = "Сп_РазработчикиПроектов" Then
+                        For i = 0 To Параметры.ds.Tables(dictNames(iC)).Rows.Count - 1
+                            .Items.Add(Параметры.ds.Tables(dictNames(iC)).Rows.Item(i).Item(0).ToString)
                         Next
                     Else
                         .DataSource = tblдатаView
@@ -314,13 +313,12 @@ Partial Public Class frmВводПравкаДоговора
 
     ''' <summary>
     ''' Loads one contract by its key into the form. Lookup codes are selected only if they still
-    ''' exist in the dictionaries; otherwise the combo is cleared.
+    ''' exist in the dictionaries.
     ''' </summary>
     Private Function m_Видформы() As Boolean
         Try
-            Dim vID_LP As String = ""
+            Dim osnPred As String = ""
             Dim vidPol As String = ""
-            Dim pravPol As String = ""
             Dim srokDeist As String = ""
             Dim osnPredStar As String = ""
             Dim razrab As String = ""
@@ -353,9 +351,9 @@ Partial Public Class frmВводПравкаДоговора
                         txtbox_КадастрНомер.Text = row.Item(2).ToString
                         _saveStep2 = txtbox_Местоположение.Text <> "" And txtbox_КадастрНомер.Text <> ""
                         txtbox_НомерГЛР.Text = row.Item(3).ToString
-                        vID_LP = row.Item(4).ToString
+                        osnPred = row.Item(4).ToString
                         vidPol = row.Item(5).ToString
-                        pravPol = row.Item(6).ToString
+                        srokDeist = row.Item(6).ToString
 
                         txtbox_НомерГосРегистр.Text = row.Item(7).ToString
                         If row.Item(8).ToString <> "" Then datepicker_ДатаГосРег.Value = CDate(row.Item(8))
@@ -416,9 +414,9 @@ Partial Public Class frmВводПравкаДоговора
             ' The selections cascade: the usage type is set only under a valid basis, and the term
             ' only under a valid usage type. An empty basis code leaves all three combos
             ' untouched.
-            If vID_LP <> "" Then
-                If (From r As DataRow In Параметры.ds.Tables("Сп_ОснованиеПредоставленияУчастка").Select("КодОснованияПредоставленияУчастка='" & vID_LP & "'")).Count() <> 0 Then
-                    cmbox_ОснованиеПредоставления.SelectedValue = vID_LP
+            If osnPred <> "" Then
+                If (From r As DataRow In Параметры.ds.Tables("Сп_ОснованиеПредоставленияУчастка").Select("КодОснованияПредоставленияУчастка='" & osnPred & "'")).Count() <> 0 Then
+                    cmbox_ОснованиеПредоставления.SelectedValue = osnPred
                     ' The usage code must be both in the dictionary and among the combo's current
                     ' items, since setting SelectedValue to a code that is not listed selects
                     ' nothing.
@@ -427,9 +425,9 @@ Partial Public Class frmВводПравкаДоговора
                         cmbox_ВидПользования.SelectedValue = vidPol
                         ' An empty term code clears the term. A code missing from the dictionary
                         ' leaves the current selection as it is.
-                        If pravPol <> "" Then
-                            If (From r As DataRow In Параметры.ds.Tables("Сп_СрокДействия").Select("КодСрокДействия='" & pravPol & "'")).Count() <> 0 Then
-                                cmbox_СрокДействия.SelectedValue = pravPol
+                        If srokDeist <> "" Then
+                            If (From r As DataRow In Параметры.ds.Tables("Сп_СрокДействия").Select("КодСрокДействия='" & srokDeist & "'")).Count() <> 0 Then
+                                cmbox_СрокДействия.SelectedValue = srokDeist
                             End If
                         Else
                             cmbox_СрокДействия.SelectedIndex = -1

@@ -5,7 +5,6 @@ Partial Public Class frmВводПравкаДоговора
 
 #Region "Переменные и структуры"
 
-    'Имена таблиц базы
 
 #End Region
 
@@ -20,7 +19,7 @@ Partial Public Class frmВводПравкаДоговора
                 dw.Value = Now() : dw.CustomFormat = " " : dw.Format = DateTimePickerFormat.Custom
             Next
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибки при обнулении datepicker")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибки при обнулении datepicker")
         End Try
     End Sub
 
@@ -48,7 +47,7 @@ Partial Public Class frmВводПравкаДоговора
             Me.Hide() : l_frmЛесопользователи.Show()
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при открытии формы ифно по лесопользователю")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при открытии формы ифно по лесопользователю")
         End Try
     End Sub
 
@@ -65,7 +64,7 @@ Partial Public Class frmВводПравкаДоговора
             Me.Hide() : l_frmЛесопользователи.Show()
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при открытии формы добавления лесопользователя")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при открытии формы добавления лесопользователя")
         End Try
     End Sub
 
@@ -92,10 +91,6 @@ Partial Public Class frmВводПравкаДоговора
         Dim l_Tables As String = tableName_Tbles(ind)
         Dim l_Column As String = ""
 
-        Dim l_Columns_Exept As New List(Of String)({"КодСубъектаРФ", "КодЛесничества", "НомерДоговора", "ДатаДоговора", "Наименование",
-                                                    "КодХарактеристики", "Доступ", "КодСтроки", "Сумма", "ЕдИзм", "Сумма2",
-                                                    "КодВидыМероприятий", "КодВидИcпользованияЛесов", "КодПериодаОтчёта", "Год",
-                                                    "КодВидыМероприятий", "КодВидыНарушений", "КодОснованияПрекращения"})
         Dim l_Columns_LesData As New List(Of String)({"ПлощадьФакИспольз", "ЗащитФактВсего", "ЗащитФактСплош",
                                                       "ЗащитФактВыбор", "ЭксплФактВсего", "ЭксплФактСплош",
                                                       "ЭксплФактВыбор", "ВсегоФактВсего", "ВсегоФактСплош",
@@ -103,8 +98,8 @@ Partial Public Class frmВводПравкаДоговора
         Try
 
             For i As Integer = 0 To Параметры.ds.Tables(l_Tables).Columns.Count - 1
-                If l_Columns_LesData.Contains(Параметры.ds.Tables(l_Tables).Columns(i).ColumnName.ToString) Then
-                    l_Column = Параметры.ds.Tables(l_Tables).Columns(i).ColumnName.ToString
+                If l_Columns_LesData.Contains(Параметры.ds.Tables(l_Tables).Columns(i).ColumnName) Then
+                    l_Column = Параметры.ds.Tables(l_Tables).Columns(i).ColumnName
                     For j As Integer = 0 To Параметры.ds.Tables(l_Tables).Rows.Count - 1
                         Параметры.ds.Tables(l_Tables).Rows(j).Item(l_Column) = DBNull.Value
                     Next
@@ -121,15 +116,15 @@ Partial Public Class frmВводПравкаДоговора
     Private Sub btn_1_ОчиститьДанные_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             txtbox_КадастрНомер.Text = "" : txtbox_Местоположение.Text = "" : txtbox_НомерАктаПриема.Text = "" : txtbox_НомерГЛР.Text = "" : txtbox_НомерГосРегистр.Text = "" : txtbox_НомерДоговора.Text = ""
-            ' Only the four dates that have their own clear buttons are passed by button name; the
-            ' contract dates are not in this list.
+            ' The four dates other than the contract's own are cleared through their clear buttons'
+            ' names.
             For Each ctrl As String In {"btn_Очист_ДатаГосРег", "btn_Очист_datepicker_ДатаПоложЗакл", "btn_Очист_datepicker_СрокОсвоен", "btn_Очист_ДатаАктПриема"}
                 m_ОчиститьДату(ctrl)
             Next
             chbox_ПроектОсвоен.CheckState = CheckState.Unchecked
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при очистке данных")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при очистке данных")
         End Try
 
     End Sub
@@ -209,7 +204,7 @@ Partial Public Class frmВводПравкаДоговора
                     Dim l_DataView As DataView = Параметры.ds.Tables(l_sprName).Copy.DefaultView
                     If Not IsNothing(cmbox_ВидПользования.SelectedItem) Then
                         With cmbox_СрокДействия
-                            .ValueMember = Параметры.ds.Tables(l_sprName).Columns(0).ColumnName.ToString : .DisplayMember = Параметры.ds.Tables(l_sprName).Columns(1).ColumnName.ToString
+                            .ValueMember = Параметры.ds.Tables(l_sprName).Columns(0).ColumnName : .DisplayMember = Параметры.ds.Tables(l_sprName).Columns(1).ColumnName
                             ' Use type "2" allows only term code 100; any other type allows every
                             ' term except 100.
                             If cmbox_ВидПользования.SelectedItem(0) = "2" Then
@@ -227,7 +222,7 @@ Partial Public Class frmВводПравкаДоговора
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при изменении списка ВидПользования")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при изменении списка ВидПользования")
         End Try
     End Sub
 
@@ -294,8 +289,8 @@ Partial Public Class frmВводПравкаДоговора
                 ' The forestry column is dropped after filtering, so columns 0 and 1 become the
                 ' value and display members.
                 l_DataTable.Columns.RemoveAt(2)
-                cmbox_Лесопользователь.ValueMember = l_DataTable.Columns(0).ColumnName.ToString : cmbox_Лесопользователь.DisplayMember = l_DataTable.Columns(1).ColumnName.ToString
-                Dim l_DataView As DataView = l_DataTable.DefaultView : cmbox_Лесопользователь.DataSource = l_DataView
+                cmbox_Лесопользователь.ValueMember = l_DataTable.Columns(0).ColumnName : cmbox_Лесопользователь.DisplayMember = l_DataTable.Columns(1).ColumnName
+                cmbox_Лесопользователь.DataSource = l_DataTable.DefaultView
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при заполнении лесопользователя в зависимости от лесничества")

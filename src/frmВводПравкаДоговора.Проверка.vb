@@ -18,11 +18,11 @@ Partial Public Class frmВводПравкаДоговора
             End If
 
             ' Trim makes a number made only of spaces count as missing.
-            If Trim(txtbox_НомерДоговора.Text.ToString) = "" Then
+            If Trim(txtbox_НомерДоговора.Text) = "" Then
                 Return "Не выбран номер договора!"
             End If
 
-            If Trim(datepicker_ДатаДоговора.Text.ToString) = "" Then
+            If Trim(datepicker_ДатаДоговора.Text) = "" Then
                 Return "Не выбрана дата договора!"
             End If
 
@@ -309,7 +309,7 @@ Partial Public Class frmВводПравкаДоговора
             Next
             Return ""
         Catch ex As Exception
-            Return ex.Message.ToString
+            Return ex.Message
         End Try
     End Function
 
@@ -331,10 +331,10 @@ Partial Public Class frmВводПравкаДоговора
                     {.cd = rw("КодСтроки").ToString, .p1 = rw("ПлощадьУстан").ToString, .p2 = rw("ПлощадьФакИспольз").ToString}
             Dim col_ri_4__ = colRam4__.ToList
 
-            Dim intContractor, intITR, intWrk As Decimal
-            intContractor = New Decimal
-            intITR = New Decimal
-            intWrk = New Decimal
+            Dim partsSum, maxPart, rowTotal As Decimal
+            partsSum = New Decimal
+            maxPart = New Decimal
+            rowTotal = New Decimal
             Dim col3__ As List(Of Decimal)
             Dim strRet, strColumn, CurrentCode, strComm As String
             strRet = "" : strColumn = "" : strComm = "" : CurrentCode = ""
@@ -344,22 +344,22 @@ Partial Public Class frmВводПравкаДоговора
 
                 For Each strR As String In {"2", "3", "5"}
                     CurrentCode = strR
-                    intITR = 0
+                    maxPart = 0
 
                     If strColumn = "ПлощадьУстан" Then
-                        col3__ = col_ri_4__.Where(Function(it) it.cd = CurrentCode.ToString).Select(Function(it) Convert.ToDecimal(it.p1)).ToList
+                        col3__ = col_ri_4__.Where(Function(it) it.cd = CurrentCode).Select(Function(it) Convert.ToDecimal(it.p1)).ToList
                     Else
-                        col3__ = col_ri_4__.Where(Function(it) it.cd = CurrentCode.ToString).Select(Function(it) Convert.ToDecimal(it.p2)).ToList
+                        col3__ = col_ri_4__.Where(Function(it) it.cd = CurrentCode).Select(Function(it) Convert.ToDecimal(it.p2)).ToList
                     End If
-                    If col3__.Count > 0 Then intITR = col3__.Max
+                    If col3__.Count > 0 Then maxPart = col3__.Max
 
                     If strColumn = "ПлощадьУстан" Then
-                        intContractor = col_ri_4__.Where(Function(it) it.cd = CurrentCode.ToString _
+                        partsSum = col_ri_4__.Where(Function(it) it.cd = CurrentCode _
                                                             AndAlso Mid(it.cd, 2, 1) = "1" _
                                                             AndAlso Not Mid(it.cd, 3, 1) = "0") _
                                                     .Select(Function(it) Convert.ToDecimal(it.p1)).ToList.Sum
                     Else
-                        intContractor = col_ri_4__.Where(Function(it) it.cd = CurrentCode.ToString _
+                        partsSum = col_ri_4__.Where(Function(it) it.cd = CurrentCode _
                                                             AndAlso Mid(it.cd, 2, 1) = "1" _
                                                             AndAlso Not Mid(it.cd, 3, 1) = "0") _
                                                     .Select(Function(it) Convert.ToDecimal(it.p2)).ToList.Sum
@@ -367,29 +367,29 @@ Partial Public Class frmВводПравкаДоговора
 
                     If strColumn = "ПлощадьУстан" Then
                         col3__ = col_ri_4__.Where(Function(it) _
-                                                    it.cd = CurrentCode.ToString _
+                                                    it.cd = CurrentCode _
                                                     AndAlso (Mid(it.cd, 2, 1) = "2" _
                                                         AndAlso Mid(it.cd, 3, 1) = "0")) _
                                            .Select(Function(it) Convert.ToDecimal(it.p1)).ToList
                     Else
                         col3__ = col_ri_4__.Where(Function(it) _
-                                                    it.cd = CurrentCode.ToString _
+                                                    it.cd = CurrentCode _
                                                     AndAlso (Mid(it.cd, 2, 1) = "2" _
                                                         AndAlso Mid(it.cd, 3, 1) = "0")) _
                                            .Select(Function(it) Convert.ToDecimal(it.p2)).ToList
                     End If
                     If col3__.Count = 0 Then
-                        intWrk = 0
+                        rowTotal = 0
                     Else
-                        intWrk = col3__.Item(0)
+                        rowTotal = col3__.Item(0)
                     End If
 
-                    ' intITR is the largest selected value. intWrk is the first row whose second
+                    ' maxPart is the largest selected value. rowTotal is the first row whose second
                     ' and third characters are "2" and "0", or zero if there is none.
-                    ' intContractor sums rows whose second character is "1" and third is not "0".
+                    ' partsSum sums rows whose second character is "1" and third is not "0".
                     ' Only one of the two messages can appear per group and column, because
                     ' Continue For skips the second comparison.
-                    If intITR > intWrk Then
+                    If maxPart > rowTotal Then
                         If strColumn = "ПлощадьУстан" Then
                             strComm = "- в разделе 4 " _
                             & " в графе Площадь, установленная правоуст. документом, " _
@@ -410,7 +410,7 @@ Partial Public Class frmВводПравкаДоговора
                         End If
                         Continue For
                     End If
-                    If intWrk > intContractor Then
+                    If rowTotal > partsSum Then
                         If strColumn = "ПлощадьУстан" Then
                             strComm = "- в разделе 4" _
                             & " в графе Площадь, установленная правоуст. документом, " _

@@ -53,8 +53,8 @@ Partial Public Class frmВводПравкаДоговора
             ' Catch returns the message.
             Me.ForestCode = cmbox_Лесничество.SelectedValue.ToString
             Me.LeaseholderId = cmbox_Лесопользователь.SelectedValue.ToString
-            Dim cdDateNew As String = datepicker_ДатаДоговора.Text.ToString
-            Dim cdNumNew As String = txtbox_НомерДоговора.Text.ToString
+            Dim cdDateNew As String = datepicker_ДатаДоговора.Text
+            Dim cdNumNew As String = txtbox_НомерДоговора.Text
 
             Using cnt As New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
                 cnt.Open()
@@ -117,12 +117,12 @@ Partial Public Class frmВводПравкаДоговора
                         If mMessage <> "" Then Return "Не был обновлен перечень видов использования: " & vbNewLine & mMessage
                     End If
                 Catch ex As Exception
-                    Return ex.Message.ToString
+                    Return ex.Message
                 End Try
             End Using
             Return ""
         Catch ex As Exception
-            Return ex.Message.ToString
+            Return ex.Message
         End Try
     End Function
     'Добавляет значения в команду как позиционные параметры
@@ -173,7 +173,7 @@ Partial Public Class frmВводПравкаДоговора
                 Dim setValues As New List(Of Object)
                 Dim command As OleDbCommand
                 For Each obj As KeyValuePair(Of String, String) In myDicForSave
-                    Console.WriteLine(obj.Value.ToString)
+                    Console.WriteLine(obj.Value)
 
                     ' Controls(name) looks only at the direct children of one panel. Names
                     ' containing "Стар" live in tblPanel_Old, "ДальГа" in tblPanel_Дальга, and all
@@ -186,7 +186,7 @@ Partial Public Class frmВводПравкаДоговора
                         ' Only text boxes and non-empty combo boxes add a "?" and a value. Empty
                         ' combos, dates and checkboxes write literals into the SQL, so the
                         ' placeholder count matches setValues.
-                        myStr &= ", " & obj.Key & "=?" : setValues.Add(Trim(txtBox.Text.ToString))
+                        myStr &= ", " & obj.Key & "=?" : setValues.Add(Trim(txtBox.Text))
                     ElseIf obj.Value.Contains("cmbox") Then
                         'ЗАПИСЫВАЕМ В СПРАВОЧНИК ДАННЫЕ С COMBOBOX'ОВ
                         Dim cmbBox As ComboBox = CType(parentTable.Controls(obj.Value), ComboBox)
@@ -289,7 +289,6 @@ Partial Public Class frmВводПравкаДоговора
             ' Разделы еще не загружены (форма открывается): красить нечего.
             If dtGrid_2.DataSource Is Nothing Then Exit Sub
             Dim myRowsIndexByGrid_2 As Integer : Dim myRowsIndexMainTbl_1 As Integer : Dim myRowsIndexMainTbl_2 As Integer
-            Dim myValue As Double = 0 : Dim myValue2 As Double = 0
             ' Both options are on, so row 1170 is cleared, locked and greyed. The DataTable row
             ' index is used as the grid row index, which assumes dtGrid_2 shows the rows in table
             ' order.
@@ -327,7 +326,7 @@ Partial Public Class frmВводПравкаДоговора
                 ' state just changed.
                 dtGrid_2.CurrentCell = dtGrid_2.Rows(Параметры.ds.Tables("Характеристика").Rows.IndexOf(Параметры.ds.Tables("Характеристика").Select(String.Format("КодХарактеристики='{0}'", "1000"))(0))).Cells.Item("Наименование")
             End If
-        Catch ex As Exception : MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибки при очистки площади ДальГа")
+        Catch ex As Exception : MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибки при очистки площади ДальГа")
         End Try
     End Sub
     Private Sub tabcntrl_Pages_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tabcntrl_Pages.SelectedIndexChanged
@@ -345,18 +344,14 @@ Partial Public Class frmВводПравкаДоговора
                 For Each mStr As String In myColumnsKod : VolumesGrid.Columns(mStr).Frozen = True : Next
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка")
         End Try
     End Sub
     Private Sub datepicker_ValueChanged(sender As Object, e As System.EventArgs) Handles datepicker_ДатаДоговораСтар.ValueChanged, _
                 datepicker_ДатаДоговора.ValueChanged, datepicker_ДатаГосРег.ValueChanged, datepicker_ДатаАктПриема.ValueChanged, datepicker_СрокОсвоен.ValueChanged, datepicker_ДатаПоложЗакл.ValueChanged
-        Dim tempDTP As DateTimePicker = CType(sender, DateTimePicker)
         ' Choosing a date puts the visible format back after a clear, so the picked date shows and
         ' is saved again.
         sender.CustomFormat = "dd/MM/yyyy"
-        If tempDTP.Name = "datepicker_ДатаДоговораСтар" And datepicker_ДатаГосРег.Text <> "" And cdDate <> "" Then
-            Dim tempDate = tempDTP.Value
-        End If
     End Sub
     Private Sub btn_Очист_ДатаГосРег_Click(sender As Object, e As EventArgs) Handles btn_Очист_ДатаГосРег.Click, btn_Очист_ДатаАктПриема.Click, _
                 btn_Очист_datepicker_СрокОсвоен.Click, btn_Очист_datepicker_ДатаПоложЗакл.Click, btn_Очист_ДатаДоговораСтар.Click
@@ -377,7 +372,7 @@ Partial Public Class frmВводПравкаДоговора
                 ' "btn_Очист_ДатаГосРег" gives "ДатаГосРег", found in "datepicker_ДатаГосРег", and
                 ' "btn_Очист_datepicker_СрокОсвоен" gives the full picker name. A name shorter
                 ' than 10 characters throws, and the Catch below reports it.
-                If obj.Value.Contains(nameBtn.ToString.Substring(10)) Then
+                If obj.Value.Contains(nameBtn.Substring(10)) Then
                     Dim dateBox As DateTimePicker = CType(parentTable.Controls(obj.Value), DateTimePicker)
                     ' A blank custom format makes the picker show nothing. Its Text is then blank,
                     ' so the save writes NULL for that column instead of the picker's stored
@@ -388,7 +383,7 @@ Partial Public Class frmВводПравкаДоговора
                 End If
             Next
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при очистке даты")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при очистке даты")
         End Try
     End Sub
 #End Region
