@@ -113,7 +113,7 @@ Public Class frmДоговоры
                                                        cdDate), conDB)
                     ' OleDb parameters are positional, so the AddWithValue calls must follow the
                     ' order of the ? marks. The date is formatted into the SQL text instead.
-                    cmdDelete.Parameters.AddWithValue("?", Convert.ToString(Параметры.codeSub))
+                    cmdDelete.Parameters.AddWithValue("?", Параметры.codeSub)
                     cmdDelete.Parameters.AddWithValue("?", cdLes)
                     cmdDelete.Parameters.AddWithValue("?", cdNum)
                     cmdDelete.ExecuteNonQuery()
@@ -122,7 +122,7 @@ Public Class frmДоговоры
                     ' number after the table changes.
                     Me.m_СортировкаЛесничествоНомер() 'Чтобы нормально отсортировывать номера договоров
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при удалении договора") : Exit Sub
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при удалении договора") : Exit Sub
                 Finally
                     conDB.Close()
                 End Try
@@ -152,7 +152,7 @@ Public Class frmДоговоры
     End Sub
 
     'Процедура при изменении текста в датапикере. Форматирование в даты
-    Private Sub dtpicker_ФильтрНомерДог_ValueChanged(sender As Object, e As EventArgs) Handles dtpicker_ФильтрДатаДог.ValueChanged
+    Private Sub dtpicker_ФильтрДатаДог_ValueChanged(sender As Object, e As EventArgs) Handles dtpicker_ФильтрДатаДог.ValueChanged
         sender.CustomFormat = "dd/MM/yyyy"
     End Sub
 
@@ -261,7 +261,7 @@ Public Class frmДоговоры
                 Dim cmdDelete As New OleDbCommand("DELETE FROM Договоры WHERE Местоположение Is Null AND SqrAll Is Null AND КадастровыйНомер Is Null AND ПереченьВидовИспользования='';", connDB)
                 cmdDelete.ExecuteNonQuery()
             Catch ex As Exception
-                MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Ошибка при чистке договоров без необходимых показателей")
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Ошибка при чистке договоров без необходимых показателей")
             Finally
                 connDB.Close()
             End Try
@@ -273,8 +273,6 @@ Public Class frmДоговоры
     Public Sub m_ФильтрыЗагрузить()
         Try
 
-            Dim возврЗначения As New List(Of String) From {"cmbox_ФильтрВидыИспольз"}
-            Dim iskatColumn As New List(Of String) From {"Сп_ВидИcпользованияЛесовЧ1"}
 
             ' создаём списки уникальных значений по столбцам, устраняя дубликаты с помощью Distinct и приводя их к листу
             Dim lesp_Лесопольз As List(Of String) = (From row In Параметры.ds.Tables("Договоры") Select row.Field(Of String)("Лесопользователь")).Distinct.ToList

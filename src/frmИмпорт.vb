@@ -4,24 +4,21 @@ Public Class frmИмпорт
     Private Sub frmИмпорт_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Only files ending in lowercase ".mdb" are listed, and the load fails here if the
         ' Загрузка folder is missing.
-        Dim variable_ = System.IO.Directory.EnumerateFiles(Application.StartupPath + "\Загрузка").Select(Function(file) file).Where(Function(file) file.ToString.EndsWith(".mdb")).ToList()
+        Dim mdbFiles = System.IO.Directory.EnumerateFiles(Application.StartupPath + "\Загрузка").Where(Function(file) file.EndsWith(".mdb")).ToList()
 
         txtbox_NamePath.Text = "\Загрузка"
 
-        For Each file As String In variable_
+        For Each file As String In mdbFiles
             lstbox_Files.Items.Add(" " + IO.Path.GetFileName(file))
         Next
     End Sub
     Private Sub btn_Импорт_Click(sender As Object, e As EventArgs) Handles btn_Импорт.Click
-        Dim сondition As Boolean
-        сondition = chbox_Cond.Checked
-
         Me.Cursor = Cursors.WaitCursor ' Стрелка показывает прогресс
 
         '1) Перебираем каждый файл, сравниваем 
-        U_Импорт.Импорт(Me, Параметры.codeSub, Параметры.codeLes, сondition, UpdateExistingRadio.Checked)
+        U_Импорт.Импорт(Me, Параметры.codeSub, Параметры.codeLes, chbox_Cond.Checked, UpdateExistingRadio.Checked)
 
-        'Удаление пустых строк по Номер-Лесхоз, Номер_участковоелесничество, Номер_лесного_квартала, Номер_выдела
+        'Удаление строк разделов, в которых все данные пусты или равны нулю
         m_Control.m_УдаляемПустыеНулевые()
         ' Runs after empty rows are removed, so the refresh shows the cleaned data.
         m_Control.m_ЧистимИнформациюИОбноSqlAll()

@@ -18,7 +18,7 @@ Module mdlЭкспорт6ОИП
             Cursor.Current = Cursors.WaitCursor
             ' The forestry part is added only when nameLes is not "(Все)". Example: nameSub
             ' "A" with "(Все)" gives "БД 6 ОИП" & Version & "_A_" & year & "_" & period.
-            Dim nameFile As String = "БД 6 ОИП" & Параметры.Version & "_" & nameSub & IIf(nameLes <> "(Все)", "_" & nameLes, "") & "_" & frmГлавная.cmbox_ГодR.Text.ToString & "_" & frmГлавная.cmbox_ПериодR.Text.ToString
+            Dim nameFile As String = "БД 6 ОИП" & Параметры.Version & "_" & nameSub & IIf(nameLes <> "(Все)", "_" & nameLes, "") & "_" & frmГлавная.cmbox_ГодR.Text & "_" & frmГлавная.cmbox_ПериодR.Text
             Dim pathNameFile As String = Application.StartupPath & "\АрхивыДляПересылки\"
             ' File.Copy below does not overwrite, so an old copy must be removed first.
             If File.Exists(pathNameFile & L_АктВыполненияРабот.Кавычки(nameFile) & ".mdb") Then

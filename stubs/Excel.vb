@@ -153,8 +153,7 @@ Namespace Excel
         ''' </summary>
         Public Property Value As Object
             Get
-                Dim c = Ws.Sheet.Cell(Row1, Col1)
-                Dim v = c.Value
+                Dim v = Ws.Sheet.Cell(Row1, Col1).Value
                 If TypeOf v Is String AndAlso CStr(v) = "" Then Return Nothing
                 Return v
             End Get
